@@ -1,0 +1,61 @@
+Partial Class frmmain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grbindexpage As System.Windows.Forms.GroupBox
+    Friend WithEvents lbltitleofhomepage As System.Windows.Forms.Label
+    Friend WithEvents cmbhtmlbackcol As System.Windows.Forms.Button
+    Friend WithEvents lblBackgroundcolor2 As System.Windows.Forms.Label
+    Friend WithEvents txttitleofhomepage_NT As System.Windows.Forms.TextBox
+    Friend WithEvents txtgalleryhight_NT As System.Windows.Forms.TextBox
+    Friend WithEvents txtgallerywidth_NT As System.Windows.Forms.TextBox
+    Friend WithEvents lblgalleryhight As System.Windows.Forms.Label
+    Friend WithEvents lblgallerywidth As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblcreatestartpage As System.Windows.Forms.Label
+    Friend WithEvents optcreateSP_True As System.Windows.Forms.RadioButton
+    Friend WithEvents optcreateSP_False As System.Windows.Forms.RadioButton
+    Friend WithEvents chklsthtmlfilename As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lblhtmlfilename As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents PicBoxDesign As System.Windows.Forms.PictureBox
+    Friend WithEvents cboflashalignment_NT As System.Windows.Forms.ComboBox
+    Friend WithEvents lblalignment2 As System.Windows.Forms.Label
+    Friend WithEvents panHtml As System.Windows.Forms.Panel
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents panfixedsize As System.Windows.Forms.Panel
+    Friend WithEvents optfixtsize As System.Windows.Forms.RadioButton
+    Friend WithEvents optfullsize As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbconnectiondelete As System.Windows.Forms.Button
+    Friend WithEvents cmbconnetctionadd As System.Windows.Forms.Button
+    Friend WithEvents lbltitel As System.Windows.Forms.Label
+    Friend WithEvents txtPassword_NT As System.Windows.Forms.TextBox
+    Friend WithEvents lblpassword As System.Windows.Forms.Label
+    Friend WithEvents txtUsername_NT As System.Windows.Forms.TextBox
+    Friend WithEvents lbltargetfolder As System.Windows.Forms.Label
+    Friend WithEvents lblusername As System.Windows.Forms.Label
+    Friend WithEvents txttargetfolder_NT As System.Windows.Forms.TextBox
+    Friend WithEvents txtPort_NT As System.Windows.Forms.TextBox
+    Friend WithEvents lblservername As System.Windows.Forms.Label
+    Friend WithEvents lblport As System.Windows.Forms.Label
+    Friend WithEvents txtServername_NT As System.Windows.Forms.TextBox
+    Friend WithEvents lstconnection_NT As System.Windows.Forms.ListBox
+    Friend WithEvents txtconnection_NT As System.Windows.Forms.TextBox
+    Friend WithEvents gbconnection As System.Windows.Forms.GroupBox
+    Friend WithEvents gbserverdata As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbconnectionrename As System.Windows.Forms.Button
+    Friend WithEvents ts_ddbfile As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents QuitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tss1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ts_ddbproject As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ts_addproject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_removeproject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts_renameproject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tss2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ts_ddblang As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ts_AddLang As System.Windows.Forms.ToolStripMenuItem
+
+End Class
