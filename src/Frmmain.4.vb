@@ -648,7 +648,7 @@ Partial Public Class frmmain
     ' Default Sprache 
     Private Sub cbodefault_lang_NT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbodefault_lang_NT.SelectedIndexChanged
         ' Projectconfig
-        Usersettings.Default_Lang(SelProjekt) = cbodefault_lang_NT.SelectedIndex.ToString
+        Usersettings.Default_Lang(SelProjekt, cbodefault_lang_NT.SelectedIndex.ToString)
     End Sub
 
     Private Sub cbofontface_NT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbofontface_NT.SelectedIndexChanged
