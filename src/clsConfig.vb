@@ -668,6 +668,7 @@ Public Class clsConfig
                 ConfigFiles.Add(line)
             End If
         Next
+        ConfigFiles.Sort() 'config_0 first: the folder listing is not sorted on every system
         If ConfigFiles.Count = 0 Then  'Datei fehlerhaft
             Throw New Exception("Fehler beim Einlesend er Projektdaten")
         End If

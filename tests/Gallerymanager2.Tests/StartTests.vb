@@ -1,0 +1,35 @@
+Imports Gallerymanager2
+
+Public Class StartTests
+    <Fact>
+    Public Sub FirstStartCreatesTranslatedFirstProject()
+        Dim form As frmmain = StartMain("LangDEU.xml")
+        Try
+            Assert.Equal({"Projekt 1"}, ProjectList(form).Items.Cast(Of String).ToArray)
+            Assert.Equal({"Galerie 1"}, form.lstGallery_NT.Items.Cast(Of String).ToArray)
+            Assert.Equal("Einstellungen", form.tabSettings.Text)
+            Assert.EndsWith("Freeware", form.Text)
+            Assert.True(Directory.Exists(Path.Combine(Root, "Projekt 1", "gallerydata", "gallery_1")))
+            Assert.Equal(2, form.cboDesign_NT.Items.Count)
+        Finally
+            CloseMain(form)
+        End Try
+        Assert.Contains("&galleryname=Galerie 1&", ReadConfig("Projekt 1"))
+    End Sub
+
+    <Fact>
+    Public Sub LaterStartReopensTheLastProject()
+        Dim form As frmmain = StartMain()
+        form.txtnewGal_NT.Text = "second"
+        Raise(form.cmbGalnew, "Click")
+        CloseMain(form)
+
+        form = ShowMain()
+        Try
+            Assert.Equal("Project 1", ProjectList(form).SelectedItem)
+            Assert.Equal({"gallery 1", "second"}, form.lstGallery_NT.Items.Cast(Of String).ToArray)
+        Finally
+            CloseMain(form)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports Gallerymanager2
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program's main form as the program does (its default instance, shown), on a fresh
+''' settings folder and project root, and drives its controls.
+''' </summary>
+Public Module TestHost
+    Public Root As String
+    Public SettingsFile As String
+
+    ''' <summary>
+    ''' Writes Usersettings.xml with the language file, the project root and Extra (more sections
+    ''' inside Usersettings), then shows the default frmmain.
+    ''' </summary>
+    Public Function StartMain(Optional ByVal Language As String = "LangENG.xml", Optional ByVal Extra As String = "") As frmmain
+        Dim home As String = Path.Combine(Path.GetTempPath(), "gm2test_" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", home)
+        Directory.CreateDirectory(Path.Combine(home, "Gallerymanager", "2.0"))
+        SettingsFile = Path.Combine(home, "Gallerymanager", "2.0", "Usersettings.xml")
+        Root = Path.Combine(home, "projects")
+        File.WriteAllText(SettingsFile, "<?xml version=""1.0"" encoding=""utf-8""?><Usersettings><Global>" &
+            "<LanguageFileName>" & Language & "</LanguageFileName><Projectrootpath>" & Root & "</Projectrootpath>" &
+            "</Global><Flash_Buttonlabels /><Projects /><FTP />" & Extra & "</Usersettings>")
+        Return ShowMain()
+    End Function
+
+    ''' <summary>
+    ''' Shows the default frmmain on the settings as they stand.
+    ''' </summary>
+    Public Function ShowMain() As frmmain
+        Dim form As frmmain = Global.Gallerymanager2.My.MyProject.Forms.frmmain
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Closes the form (which saves the project and the settings) and drops the default instance.
+    ''' </summary>
+    Public Sub CloseMain(ByVal Form As frmmain)
+        Form.Close()
+        Form.Dispose()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event through its protected On... method, as a user action would.
+    ''' </summary>
+    Public Sub Raise(ByVal Target As Object, ByVal EventName As String)
+        Dim method As MethodInfo = Target.GetType.GetMethod("On" & EventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(EventArgs)}, Nothing)
+        method.Invoke(Target, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Answers every modal dialog that opens while Action runs with Handler, and returns how many
+    ''' were answered.
+    ''' </summary>
+    Public Function Answering(ByVal Handler As Action(Of Form), ByVal Action As Action) As Integer
+        Dim count As Integer = 0
+        Dim seen As New List(Of Form)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
+                                           seen.Add(f)
+                                           count += 1
+                                           Handler(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Action()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        Return count
+    End Function
+
+    ''' <summary>
+    ''' Handler for Answering: message boxes get Result, the input dialog gets Text and apply.
+    ''' </summary>
+    Public Function Reply(ByVal Result As DialogResult, Optional ByVal Text As String = "") As Action(Of Form)
+        Return Sub(f As Form)
+                   If TypeOf f Is Inputdialog Then
+                       CType(f, Inputdialog).txtInput_NT.Text = Text
+                       Raise(CType(f, Inputdialog).cmbapply, "Click")
+                   Else
+                       f.DialogResult = Result
+                   End If
+               End Sub
+    End Function
+
+    Public Function ReadConfig(ByVal Project As String, Optional ByVal Index As Integer = 0) As String
+        Return File.ReadAllText(Path.Combine(Root, Project, "gallerydata", "config_" & Index & ".txt"), Text.Encoding.GetEncoding(1252))
+    End Function
+End Module
+
+Public Module FormParts
+    ''' <summary>
+    ''' The project list, a private control of the tool strip.
+    ''' </summary>
+    Public Function ProjectList(ByVal Form As frmmain) As ToolStripComboBox
+        Return CType(GetType(frmmain).GetField("_ts_cboproject_NT", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Form), ToolStripComboBox)
+    End Function
+End Module
