@@ -731,9 +731,99 @@ Partial Public Class frmmain
             ProjConfig.Fontsize = value
         End If
     End Sub
+
+    Private Sub txtDescription_h_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtDescription_h_NT.Leave
+        Leave_Integer(txtDescription_h_NT, ProjConfig.Description_h, 20, 1000)
+    End Sub
+
+    Private Sub txtDescription_w_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtDescription_w_NT.Leave
+        Leave_Integer(txtDescription_w_NT, ProjConfig.Description_w, 50, 1000)
+    End Sub
+
+    Private Sub txtmenu1_rawcount_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtmenu1_rawcount_NT.Leave
+        Leave_Integer(txtmenu1_rawcount_NT, ProjConfig.Menu1_rawcount, 1, 20)
+    End Sub
+
+    Private Sub txtmenu2_rawcount_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtmenu2_rawcount_NT.Leave
+        Leave_Integer(txtmenu2_rawcount_NT, ProjConfig.Menu2_rawcount, 1, 20)
+    End Sub
+
+    Private Sub txtslidetime_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtslidetime_NT.Leave
+        Leave_Integer(txtslidetime_NT, ProjConfig.Slidetime, 1, 9)
+    End Sub
+
+    ''' <summary>
+    ''' As txtTsize_NT_Leave: a rejected entry shows the stored value again, an accepted one
+    ''' (clamped to Min..Max) is stored. Value is a ProjConfig property, passed by reference.
+    ''' </summary>
+    Private Sub Leave_Integer(ByVal Box As TextBox, ByRef Value As Integer, ByVal Min As Integer, ByVal Max As Integer)
+        Dim Wert As Integer = Input_Integer(Box.Text, Min, Max)
+        If Wert <> -1 Then Value = Wert
+        Box.Text = Value.ToString
+    End Sub
+
+    Private Sub chkOptions_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkfavorits.CheckedChanged, chkhideborder.CheckedChanged, chknextbutton.CheckedChanged, chkoverview.CheckedChanged, chkpicturedownload.CheckedChanged, chkscrollbutton.CheckedChanged, chksearch.CheckedChanged, chkvideoprev.CheckedChanged
+        ProjConfig.Favorits = chkfavorits.Checked
+        ProjConfig.Hideborder = chkhideborder.Checked
+        ProjConfig.Nextbutton = chknextbutton.Checked
+        ProjConfig.Overview = chkoverview.Checked
+        ProjConfig.Picturedownload = chkpicturedownload.Checked
+        ProjConfig.Scrollbutton = chkscrollbutton.Checked
+        ProjConfig.Search = chksearch.Checked
+        ProjConfig.Videoprev = chkvideoprev.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The colours are stored as "0xRRGGBB", the form Parameter2form reads with HexToSysColor.
+    ''' </summary>
+    Private Sub cmbColor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbButtColor.Click, cmbB_m_color.Click, cmbFontColor.Click, cmbFontbackcolor.Click, cmbBackgroundcolor.Click
+        Dim Button As Button = CType(sender, Button)
+        Button.BackColor = ShowColorPicker(Button.BackColor)
+        Dim Farbe As String = "0x" & SysColorToHex(Button.BackColor)
+        Select Case Button.Name
+            Case "cmbButtColor"
+                ProjConfig.Buttoncolor = Farbe
+            Case "cmbB_m_color"
+                ProjConfig.B_m_color = Farbe
+            Case "cmbFontColor"
+                ProjConfig.Fontcolor = Farbe
+            Case "cmbFontbackcolor"
+                ProjConfig.Fontbackcolor = Farbe
+            Case "cmbBackgroundcolor"
+                ProjConfig.Backgroundcolor = Farbe
+        End Select
+    End Sub
+
+    Private Sub cboDesign_NT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboDesign_NT.SelectedIndexChanged
+        ' LoadProject clears the selection first when the project's design is not in the list.
+        If cboDesign_NT.SelectedIndex = -1 Then Exit Sub
+        Designvorschau()
+    End Sub
+
+    ' Stored as "True" or "False", the text cmbFileNew parses.
+    Private Sub optpicreverse_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optpicreverse_True.CheckedChanged, optpicreverse_False.CheckedChanged
+        Usersettings.Pic_Reverse(SelProjekt, optpicreverse_True.Checked.ToString)
+    End Sub
+
+    Private Sub optgalleryreverse_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optgalleryreverse_True.CheckedChanged, optgalleryreverse_False.CheckedChanged
+        If ProjConfig.Gallery_reversed = optgalleryreverse_True.Checked Then Exit Sub
+        ProjConfig.Gallery_reversed = optgalleryreverse_True.Checked
+        Usersettings.Gallery_Reverse(SelProjekt, optgalleryreverse_True.Checked.ToString)
+        lstGallery_update(0)
+    End Sub
 #End Region
 
 #Region "Shared Options"
+    Private Sub cmbsoundEndf_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbsoundEndf.Click
+        ProjConfig.Sound = "no"
+        txtsound_NT.Text = String.Empty
+    End Sub
+
+    Private Sub cmbBackgroundimageEntf_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBackgroundimageEntf.Click
+        ProjConfig.Backgroundimage = "no"
+        txtBackgroundimage_NT.Text = String.Empty
+    End Sub
+
     Private Sub cmbsoundwaehlen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbsoundwaehlen.Click
         ProjConfig.Sound = GetShared(Auswahl.Sound)
         ' "no" marks that nothing is chosen, and it is shown as an empty box.

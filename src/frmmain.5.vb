@@ -13,6 +13,39 @@ Imports Gallerymanager2.Language
 Partial Public Class frmmain
     Inherits System.Windows.Forms.Form
 
+    Private Sub QuitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub SettingsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
+        frmsettings.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Creates the project as the first start does (folders, one language, one gallery) and
+    ''' selects it; the selection saves the project that was open and loads the new one.
+    ''' </summary>
+    Private Sub ts_addproject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ts_addproject.Click
+        Dim Projektname As String = Inputdialog.Show(Translation.GetTextbyText("project name"))
+        If Projektname = String.Empty Then Exit Sub
+
+        Projektname = Help_Method.AdjustPath(Projektname)
+        If Usersettings.GetProjectnames().Contains(Projektname) Then
+            MessageBox.Show(Translation.GetTextbyID("0021", Projektname), "Gallerymanager", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
+        If SelProjekt <> String.Empty Then Save_Project()
+        ProjConfig = New clsConfig(Usersettings.Projectrootpath("") & "\" & Projektname & GallFolder, False)
+        SetDefault_frome_scratch(Projektname)
+        ' Written here and SelProjekt cleared, so selecting it loads the new project and saves
+        ' nothing for it before Parameter2form has filled its settings.
+        ProjConfig.WriteConfig(GetlicenseKey())
+        SelProjekt = String.Empty
+        ts_cboproject_NT.SelectedItem = Projektname
+    End Sub
+
     ''' <summary>
     ''' The settings entry is renamed before the folder, so a failed folder rename can be undone by
     ''' renaming the entry back. Both steps use the old name, which is still held in SelProjekt.

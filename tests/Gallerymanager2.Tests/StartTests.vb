@@ -32,4 +32,24 @@ Public Class StartTests
             CloseMain(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UnhandledExceptionShowsTheErrorDialog()
+        Dim form As frmmain = StartMain()
+        Try
+            Dim app As Object = Global.Gallerymanager2.My.MyProject.Application
+            Dim handler As Reflection.MethodInfo = app.GetType.GetMethod("MyApplication_UnhandledException", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim args As New ApplicationServices.UnhandledExceptionEventArgs(True, New InvalidOperationException("boom"))
+            Dim shown As Form = Nothing
+            Answering(Sub(f)
+                          shown = f
+                          f.Close()
+                      End Sub, Sub() handler.Invoke(app, {app, args}))
+            Assert.Equal("boom", CType(shown, Unhandled_error).lblmessage.Text)
+            Assert.Contains("InvalidOperationException", CType(shown, Unhandled_error).txtexeptiontext.Text)
+            Assert.False(args.ExitApplication)
+        Finally
+            CloseMain(form)
+        End Try
+    End Sub
 End Class

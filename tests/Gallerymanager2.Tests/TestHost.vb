@@ -49,10 +49,10 @@ Public Module TestHost
     ''' <summary>
     ''' Raises a control's event through its protected On... method, as a user action would.
     ''' </summary>
-    Public Sub Raise(ByVal Target As Object, ByVal EventName As String)
+    Public Sub Raise(ByVal Target As Object, ByVal EventName As String, Optional ByVal Pump As Boolean = True)
         Dim method As MethodInfo = Target.GetType.GetMethod("On" & EventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(EventArgs)}, Nothing)
         method.Invoke(Target, {EventArgs.Empty})
-        Application.DoEvents()
+        If Pump Then Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -62,10 +62,15 @@ Public Module TestHost
     Public Function Answering(ByVal Handler As Action(Of Form), ByVal Action As Action) As Integer
         Dim count As Integer = 0
         Dim seen As New List(Of Form)
+        Dim shown As New List(Of Form)
         Dim timer As New Timer With {.Interval = 50}
+        ' A dialog is answered one tick after it shows, once its own message loop runs.
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
+                                       If f.Modal AndAlso f.Visible AndAlso Not shown.Contains(f) Then
+                                           shown.Add(f)
+                                           Exit For
+                                       ElseIf f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                                            seen.Add(f)
                                            count += 1
                                            Handler(f)
@@ -90,7 +95,7 @@ Public Module TestHost
         Return Sub(f As Form)
                    If TypeOf f Is Inputdialog Then
                        CType(f, Inputdialog).txtInput_NT.Text = Text
-                       Raise(CType(f, Inputdialog).cmbapply, "Click")
+                       Raise(CType(f, Inputdialog).cmbapply, "Click", False)
                    Else
                        f.DialogResult = Result
                    End If
