@@ -402,6 +402,119 @@ Partial Public Class frmmain
 
 #End Region
 
+#Region "Homepage Menu"
+
+    Private Sub cmbMenunew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenunew.Click
+        If Menuname_taken() Then Exit Sub
+
+        ' Every language gets the entry, with "no" as its text, as AddGallery does for galleries.
+        Dim c As Integer = ProjConfig.LngIndex
+        For z As Integer = 0 To ProjConfig.Languages.Count - 1
+            ProjConfig.LngIndex = z
+            ProjConfig.LngTexte.Hp_menuname.Add(txtnewmenu_NT.Text)
+            ProjConfig.LngTexte.Hp_menutext.Add("no")
+        Next
+        ProjConfig.LngIndex = c
+
+        lstHpmenu_update(ProjConfig.LngTexte.Hp_menuname.Count - 1)
+        txtnewmenu_NT.Text = String.Empty
+    End Sub
+
+    Private Sub cmbMenudel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenudel.Click
+        If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
+
+        Dim Dia As DialogResult = MessageBox.Show(Translation.GetTextbyID("0032"), "Gallerymanager", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        If Dia <> Windows.Forms.DialogResult.Yes Then Exit Sub
+
+        Dim list As ArrayList = Help_Method.LstSelectedIndices2AL(lstHpmenu_NT.SelectedIndices)
+        Dim c As Integer = ProjConfig.LngIndex
+        For z As Integer = 0 To ProjConfig.Languages.Count - 1
+            ProjConfig.LngIndex = z
+            ' From the highest index down, so the lower ones stay valid.
+            For count As Integer = list.Count - 1 To 0 Step -1
+                ProjConfig.LngTexte.Hp_menuname.RemoveAt(CInt(list(count)))
+                ProjConfig.LngTexte.Hp_menutext.RemoveAt(CInt(list(count)))
+            Next
+        Next
+        ProjConfig.LngIndex = c
+
+        lstHpmenu_update(0)
+    End Sub
+
+    Private Sub cmbMenurename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenurename.Click
+        If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
+        If Menuname_taken() Then Exit Sub
+
+        Dim indx As Integer = lstHpmenu_NT.SelectedIndex
+        ProjConfig.LngTexte.Hp_menuname.Item(indx) = txtnewmenu_NT.Text
+        lstHpmenu_update(indx)
+        txtnewmenu_NT.Text = String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' Shows message 0031 for an empty box and 0030 for a name the menu already has.
+    ''' </summary>
+    Private Function Menuname_taken() As Boolean
+        If txtnewmenu_NT.Text = String.Empty Then
+            MessageBox.Show(Translation.GetTextbyID("0031"), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return True
+        End If
+        If ProjConfig.LngTexte.Hp_menuname.Contains(txtnewmenu_NT.Text) Then
+            MessageBox.Show(Translation.GetTextbyID("0030"), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return True
+        End If
+        Return False
+    End Function
+
+    Private Sub cmbMenudesc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenudesc.Click
+        If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
+
+        With ProjConfig.LngTexte.Hp_menutext
+            Dim HTMLBox As New HtmlEdit
+            HTMLBox.RootPath = Usersettings.Projectrootpath("") & "\" & SelProjekt
+            HTMLBox.SharedPath = SharedFolder
+            HTMLBox.Caption = Translation.GetTextbyText("description")
+            ' "no" marks an empty text; it is not loaded into the editor.
+            If .Item(lstHpmenu_NT.SelectedIndex).ToString <> "no" Then
+                HTMLBox.Edittext = .Item(lstHpmenu_NT.SelectedIndex).ToString
+            End If
+
+            If HTMLBox.ShowDialog(Me) = DialogResult.OK Then
+                If HTMLBox.Edittext = String.Empty Then HTMLBox.Edittext = "no"
+                .Item(lstHpmenu_NT.SelectedIndex) = HTMLBox.Edittext
+            End If
+        End With
+    End Sub
+
+    Private Sub cmbdirectlink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbdirectlink.Click
+        If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
+
+        With ProjConfig.LngTexte.Hp_menutext
+            Dim txt As String = Directlink.Show(.Item(lstHpmenu_NT.SelectedIndex).ToString)
+            ' An empty link is stored as the "no" marker.
+            If txt = String.Empty Then txt = "no"
+            .Item(lstHpmenu_NT.SelectedIndex) = txt
+        End With
+    End Sub
+
+    Private Sub cmbMenuMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenuTop_NT.Click, cmbMenuUp_NT.Click, cmbMenuDown_NT.Click, cmbMenuBot_NT.Click
+        If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
+
+        Dim varDirection As clsConfig.Direction
+        If sender Is cmbMenuTop_NT Then
+            varDirection = clsConfig.Direction.MoveTop
+        ElseIf sender Is cmbMenuUp_NT Then
+            varDirection = clsConfig.Direction.MoveUp
+        ElseIf sender Is cmbMenuDown_NT Then
+            varDirection = clsConfig.Direction.MoveDown
+        Else
+            varDirection = clsConfig.Direction.MoveBottom
+        End If
+        lstHpmenu_update(ProjConfig.MoveHpmenu(Help_Method.LstSelectedIndices2AL(lstHpmenu_NT.SelectedIndices), varDirection))
+    End Sub
+
+#End Region
+
 #Region "Ordererchanged"
 
     Private Sub lstGallery_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstGallery_NT.SelectedIndexChanged

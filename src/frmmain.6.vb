@@ -275,6 +275,12 @@ Partial Public Class frmmain
         Else
             optcreateSP_False.Checked = True
         End If
+        ' The boxes show a fixed size; a full size ("100%") leaves them empty.
+        Dim Breite As String = Usersettings.Html_Flashwidth(SelProjekt, "")
+        Dim Hoehe As String = Usersettings.Html_Flashheight(SelProjekt, "")
+        If InStr(Breite & Hoehe, "%") > 0 Then Breite = String.Empty : Hoehe = String.Empty
+        txtgallerywidth_NT.Text = Breite
+        txtgalleryhight_NT.Text = Hoehe
         'fulls flash size
         If InStr(Usersettings.Html_Flashwidth(SelProjekt, ""), "%") > 0 Or InStr(Usersettings.Html_Flashheight(SelProjekt, ""), "%") > 0 Then
             optfullsize.Checked = True

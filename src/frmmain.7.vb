@@ -189,6 +189,59 @@ Partial Public Class frmmain
         Return Url
     End Function
 
+#Region "HTML start page"
+    Private Sub optcreateSP_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optcreateSP_True.CheckedChanged, optcreateSP_False.CheckedChanged
+        Usersettings.Html_create(SelProjekt, optcreateSP_True.Checked.ToString)
+    End Sub
+
+    Private Sub chklsthtmlfilename_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles chklsthtmlfilename.Leave
+        Usersettings.Html_Filenames(SelProjekt, New ArrayList(chklsthtmlfilename.CheckedItems))
+    End Sub
+
+    Private Sub txttitleofhomepage_NT_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txttitleofhomepage_NT.TextChanged
+        Usersettings.Html_Titel(SelProjekt, txttitleofhomepage_NT.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Stored as "#RRGGBB", the form HexToSysColor_html reads.
+    ''' </summary>
+    Private Sub cmbhtmlbackcol_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbhtmlbackcol.Click
+        cmbhtmlbackcol.BackColor = ShowColorPicker(cmbhtmlbackcol.BackColor)
+        Usersettings.Html_Background_Color(SelProjekt, "#" & SysColorToHex(cmbhtmlbackcol.BackColor))
+    End Sub
+
+    ' The item order is the one Parameter2form maps: centered, top center, none (top left).
+    Private Sub cboflashalignment_NT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboflashalignment_NT.SelectedIndexChanged
+        Select Case cboflashalignment_NT.SelectedIndex
+            Case 0
+                Usersettings.Html_Flash_Alignment(SelProjekt, clsUserSettings.FlAlignment.Centered)
+            Case 1
+                Usersettings.Html_Flash_Alignment(SelProjekt, clsUserSettings.FlAlignment.TopCenter)
+            Case 2
+                Usersettings.Html_Flash_Alignment(SelProjekt, clsUserSettings.FlAlignment.None)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Full size stores "100%" for both sides; fixed size the numbers of the two boxes, an empty
+    ''' box taking the smallest size.
+    ''' </summary>
+    Private Sub Flashsize_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles optfullsize.CheckedChanged, optfixtsize.CheckedChanged, txtgallerywidth_NT.Leave, txtgalleryhight_NT.Leave
+        If optfullsize.Checked Then
+            Usersettings.Html_Flashwidth(SelProjekt, "100%")
+            Usersettings.Html_Flashheight(SelProjekt, "100%")
+            Exit Sub
+        End If
+
+        Dim Wert As Integer = Input_Integer(txtgallerywidth_NT.Text, 100, 3000)
+        If Wert <> -1 Then Usersettings.Html_Flashwidth(SelProjekt, Wert.ToString)
+        txtgallerywidth_NT.Text = Usersettings.Html_Flashwidth(SelProjekt, "")
+        Wert = Input_Integer(txtgalleryhight_NT.Text, 100, 3000)
+        If Wert <> -1 Then Usersettings.Html_Flashheight(SelProjekt, Wert.ToString)
+        txtgalleryhight_NT.Text = Usersettings.Html_Flashheight(SelProjekt, "")
+    End Sub
+#End Region
+
     ''' <summary>
     ''' Writes the same page once under every file name configured for the project.
     ''' </summary>
