@@ -390,6 +390,100 @@ Partial Public Class frmmain
         Return Zahl * 0.5
     End Function
 
+#Region "FTP tab"
+    Private Sub cmbconnetctionadd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbconnetctionadd.Click
+        Dim Name As String = Inputdialog.Show(Translation.GetTextbyText("connection name"))
+        If Name = String.Empty Then Exit Sub
+        Try
+            Usersettings.AddFTPConnection(Name)
+        Catch ex As Exception
+            MessageBox.Show(Translation.GetTextbyID("0021", Name), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        ' The standard FTP port, so Ftpupload always finds a number.
+        Usersettings.Ftp_port(Name, "21")
+        lstconnection_update(Name)
+    End Sub
+
+    Private Sub cmbconnectionrename_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbconnectionrename.Click
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        Dim Oldname As String = lstconnection_NT.SelectedItem.ToString
+        Dim Name As String = Inputdialog.Show(Translation.GetTextbyText("connection name"), "", Oldname)
+        If Name = String.Empty Or Name = Oldname Then Exit Sub
+        Try
+            Usersettings.RenameFTPConnection(Oldname, Name)
+        Catch ex As Exception
+            MessageBox.Show(Translation.GetTextbyID("0021", Name), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        lstconnection_update(Name)
+    End Sub
+
+    Private Sub cmbconnectiondelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbconnectiondelete.Click
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        If MessageBox.Show(Translation.GetTextbyID("0032"), "Gallerymanager", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Usersettings.DelFTPConnection(lstconnection_NT.SelectedItem.ToString)
+        lstconnection_update(String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Refills the list and selects Selected, else the first connection; with none the fields are
+    ''' emptied and the server group is disabled, as Parameter2form does.
+    ''' </summary>
+    Private Sub lstconnection_update(ByVal Selected As String)
+        lstconnection_NT.Items.Clear()
+        lstconnection_NT.Items.AddRange(Usersettings.GetFTPConnections().ToArray)
+        lstconnection_NT.SelectedItem = Selected
+        If lstconnection_NT.SelectedIndex = -1 And lstconnection_NT.Items.Count > 0 Then lstconnection_NT.SelectedIndex = 0
+        If lstconnection_NT.Items.Count = 0 Then
+            For Each Box As TextBox In New TextBox() {txtServername_NT, txtPort_NT, txtUsername_NT, txtPassword_NT, txttargetfolder_NT}
+                Box.Text = String.Empty
+            Next
+            gbserverdata.Enabled = False
+        End If
+    End Sub
+
+    Private Sub lstconnection_NT_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstconnection_NT.SelectedIndexChanged
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        Dim Name As String = lstconnection_NT.SelectedItem.ToString
+        txtServername_NT.Text = Usersettings.Ftp_server(Name, "")
+        txtPort_NT.Text = Usersettings.Ftp_port(Name, "")
+        txtUsername_NT.Text = Usersettings.Ftp_Username(Name, "")
+        txtPassword_NT.Text = Usersettings.Ftp_Password(Name, "")
+        txttargetfolder_NT.Text = Usersettings.Ftp_Srvpath(Name, "")
+        Usersettings.Selected_FTP(SelProjekt, Name)
+        gbserverdata.Enabled = True
+    End Sub
+
+    Private Sub txtServerdata_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtServername_NT.Leave, txtUsername_NT.Leave, txtPassword_NT.Leave, txttargetfolder_NT.Leave
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        Dim Name As String = lstconnection_NT.SelectedItem.ToString
+        Usersettings.Ftp_server(Name, txtServername_NT.Text)
+        Usersettings.Ftp_Username(Name, txtUsername_NT.Text)
+        Usersettings.Ftp_Password(Name, txtPassword_NT.Text)
+        Usersettings.Ftp_Srvpath(Name, txttargetfolder_NT.Text)
+    End Sub
+
+    ' Ftpupload parses the port, so only a number in the port range is stored.
+    Private Sub txtPort_NT_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtPort_NT.Leave
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        Dim Name As String = lstconnection_NT.SelectedItem.ToString
+        Dim Wert As Integer = Input_Integer(txtPort_NT.Text, 1, 65535)
+        If Wert <> -1 Then Usersettings.Ftp_port(Name, Wert.ToString)
+        txtPort_NT.Text = Usersettings.Ftp_port(Name, "")
+    End Sub
+
+    Private Sub cmbuploadfiles_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbuploadfiles.Click
+        If lstconnection_NT.SelectedIndex = -1 Then Exit Sub
+        Save_Project()
+        Ftpupload(lstconnection_NT.SelectedItem.ToString)
+    End Sub
+
+    Private Sub cmbcancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbcancel.Click
+        ftpAbort = True
+    End Sub
+#End Region
+
     ''' <summary>
     ''' Uploads the whole project folder to the selected FTP connection and writes progress to
     ''' txtstatus_NT. Errors raised inside the Try end in the status box rather than being thrown.

@@ -3,7 +3,7 @@
 # tests under Mono. Needs an X display (run it under xvfb-run).
 set -euo pipefail
 cd "$(dirname "$0")/.."
-dotnet build tests/Gallerymanager2.Tests -c Release -nologo -v q
+dotnet build tests/Gallerymanager2.Tests -c Release -nologo -v q -clp:ErrorsOnly
 
 free_port() { /usr/bin/python3 -c 'import socket; s=socket.socket(); s.bind(("127.0.0.1", 0)); print(s.getsockname()[1])'; }
 export GM_FTP_ROOT=$(mktemp -d) GM_FTP_PORT=$(free_port) GM_FTP_USER=gmtest GM_FTP_PASSWORD=gmsecret
