@@ -309,7 +309,8 @@ Partial Public Class frmmain
     ' tasten abfrage
     Private Sub lsvfiles_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lsvfiles.KeyDown
         'select all items
-        If e.Control AndAlso e.KeyValue = 65 Then
+        ' KeyCode, not KeyValue: on Mono KeyValue carries the Ctrl bit too.
+        If e.Control AndAlso e.KeyCode = Keys.A Then
             Dim li As ListViewItem
             For Each li In lsvfiles.Items
                 li.Selected = True
@@ -501,7 +502,7 @@ Partial Public Class frmmain
             If My.Computer.FileSystem.FileExists(Tempfilename) Then
                 Try
                     ' read Bitmap
-                    Orginal_Bmap = New Drawing.Bitmap(Tempfilename)
+                    Orginal_Bmap = New Drawing.Bitmap(GdiPath(Tempfilename))
                     ' The width keeps the aspect ratio. VB's / divides as floating point, so for a
                     ' height of 600 a 1200x800 picture gives 600 / 800 * 1200 = 900.
                     actwidth = CInt(herz / Orginal_Bmap.Size.Height * Orginal_Bmap.Size.Width)
@@ -586,7 +587,7 @@ Partial Public Class frmmain
             Dim cmbbutton As Button = CType(sender, Button)
             Try
                 ' read Bitmap
-                Orginal_Bmap = New Drawing.Bitmap(Tempfilename)
+                Orginal_Bmap = New Drawing.Bitmap(GdiPath(Tempfilename))
                 ' The direction depends on the control's Name, so renaming cmbRotleft changes
                 ' which way it turns.
                 If cmbbutton.Name = "cmbRotleft" Then

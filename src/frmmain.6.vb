@@ -528,7 +528,7 @@ Partial Public Class frmmain
         ' Designvorschau
         Dim pfad As String = MyAppPath & "\Designs\" & cboDesign_NT.SelectedItem.ToString & ".jpg"
         If My.Computer.FileSystem.FileExists(pfad) Then
-            Dim myoriginal As New Bitmap(pfad)
+            Dim myoriginal As New Bitmap(GdiPath(pfad))
             PicBoxDesign.Image = Thumbnail_Proportional(myoriginal, 0, 203)
             ' Disposing releases the file lock that Bitmap holds on the preview image.
             myoriginal.Dispose()

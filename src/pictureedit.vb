@@ -72,7 +72,7 @@ Module pictureedit
         JPEGParam.Param(0) = New Imaging.EncoderParameter(Encoder.Quality, Qualitiy)
 
         ' The encoder is chosen by its position in the GetImageEncoders list, not by MIME type.
-        Image.Save(OutPutFile, JPEGCodec(1), JPEGParam)
+        Image.Save(GdiPath(OutPutFile), JPEGCodec(1), JPEGParam)
 
     End Sub
 
@@ -84,6 +84,14 @@ Module pictureedit
         SrcPicture.RotateFlip(RotateFlipType.Rotate270FlipNone)
         Return SrcPicture
 
+    End Function
+
+    ''' <summary>
+    ''' GDI+ opens and writes picture files itself, past the runtime's path mapping, so the
+    ''' program's backslash paths reach it with the system's separator ("\" stays "\" on Windows).
+    ''' </summary>
+    Public Function GdiPath(ByVal FilePath As String) As String
+        Return FilePath.Replace("\"c, IO.Path.DirectorySeparatorChar)
     End Function
 
     Public Function PicRotateRight(ByVal SrcPicture As Bitmap) As Bitmap

@@ -49,9 +49,9 @@ Public Module TestHost
     ''' <summary>
     ''' Raises a control's event through its protected On... method, as a user action would.
     ''' </summary>
-    Public Sub Raise(ByVal Target As Object, ByVal EventName As String, Optional ByVal Pump As Boolean = True)
-        Dim method As MethodInfo = Target.GetType.GetMethod("On" & EventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(EventArgs)}, Nothing)
-        method.Invoke(Target, {EventArgs.Empty})
+    Public Sub Raise(ByVal Target As Object, ByVal EventName As String, Optional ByVal Pump As Boolean = True, Optional ByVal Args As EventArgs = Nothing)
+        Dim method As MethodInfo = Target.GetType.GetMethod("On" & EventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        method.Invoke(Target, {If(Args, EventArgs.Empty)})
         If Pump Then Application.DoEvents()
     End Sub
 
@@ -99,6 +99,16 @@ Public Module TestHost
                    Else
                        f.DialogResult = Result
                    End If
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Handler for Answering: types FileName into a file dialog and opens it.
+    ''' </summary>
+    Public Function PickFile(ByVal FileName As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+                   Raise(f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open"), "Click", False)
                End Sub
     End Function
 
