@@ -72,6 +72,8 @@ Partial Public Class frmmain
             MessageBox.Show(Translation.GetTextbyID("0029", ""), "Gallerymanager", _
                                                     MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
+            ' Saved under the old name first: the reload below reads the project from its files.
+            Save_Project()
             Try
                 Usersettings.RenameProject(SelProjekt, neuerName)
             Catch ex As Exception

@@ -119,9 +119,21 @@ End Module
 
 Public Module FormParts
     ''' <summary>
-    ''' The project list, a private control of the tool strip.
+    ''' The project and language lists, private controls of the tool strip.
     ''' </summary>
     Public Function ProjectList(ByVal Form As frmmain) As ToolStripComboBox
-        Return CType(GetType(frmmain).GetField("_ts_cboproject_NT", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Form), ToolStripComboBox)
+        Return ToolCombo(Form, "ts_cboproject_NT")
+    End Function
+
+    Public Function LanguageList(ByVal Form As frmmain) As ToolStripComboBox
+        Return ToolCombo(Form, "ts_cbolang_NT")
+    End Function
+
+    Private Function ToolCombo(ByVal Form As frmmain, ByVal Name As String) As ToolStripComboBox
+        Return CType(GetType(frmmain).GetField("_" & Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Form), ToolStripComboBox)
+    End Function
+
+    Public Function Texts(ByVal Items As IEnumerable) As String()
+        Return Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray
     End Function
 End Module
