@@ -2,15 +2,6 @@ Imports System.Drawing.Imaging
 Imports Gallerymanager2
 
 Public Class PictureTests
-    Private Shared Function NewPicture(ByVal Name As String, ByVal Width As Integer, ByVal Height As Integer) As String
-        Dim file As String = Path.Combine(Path.GetTempPath(), "gm2pic_" & Guid.NewGuid.ToString("N"), Name)
-        Directory.CreateDirectory(Path.GetDirectoryName(file))
-        Using picture As New Bitmap(Width, Height)
-            picture.Save(file, ImageFormat.Jpeg)
-        End Using
-        Return file
-    End Function
-
     Private Shared Function Dimension(ByVal File As String) As Size
         Using picture As New Bitmap(File)
             Assert.Equal(ImageFormat.Jpeg.Guid, picture.RawFormat.Guid)

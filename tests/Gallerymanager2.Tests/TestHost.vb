@@ -73,7 +73,9 @@ Public Module TestHost
                                        ElseIf f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                                            seen.Add(f)
                                            count += 1
-                                           Handler(f)
+                                           ' Posted, so the tick ends first and the dialogs the
+                                           ' handler opens are answered too.
+                                           f.BeginInvoke(New Action(Sub() Handler(f)))
                                            Exit For
                                        End If
                                    Next
@@ -110,6 +112,27 @@ Public Module TestHost
                    f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
                    Raise(f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open"), "Click", False)
                End Sub
+    End Function
+
+    ''' <summary>
+    ''' Handler for Answering: chooses Folder in a folder dialog.
+    ''' </summary>
+    Public Function PickFolder(ByVal Folder As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   ' The dialog form knows its FolderBrowserDialog, which hands on SelectedPath.
+                   Dim owner As FieldInfo = f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).First(Function(x) GetType(CommonDialog).IsAssignableFrom(x.FieldType))
+                   CType(owner.GetValue(f), FolderBrowserDialog).SelectedPath = Folder
+                   Raise(f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK"), "Click", False)
+               End Sub
+    End Function
+
+    Public Function NewPicture(ByVal Name As String, ByVal Width As Integer, ByVal Height As Integer) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "gm2pic_" & Guid.NewGuid.ToString("N"), Name)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Using picture As New Bitmap(Width, Height)
+            picture.Save(file, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return file
     End Function
 
     Public Function ReadConfig(ByVal Project As String, Optional ByVal Index As Integer = 0) As String
