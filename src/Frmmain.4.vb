@@ -502,7 +502,7 @@ Partial Public Class frmmain
             If My.Computer.FileSystem.FileExists(Tempfilename) Then
                 Try
                     ' read Bitmap
-                    Orginal_Bmap = New Drawing.Bitmap(GdiPath(Tempfilename))
+                    Orginal_Bmap = New Drawing.Bitmap(SystemPath(Tempfilename))
                     ' The width keeps the aspect ratio. VB's / divides as floating point, so for a
                     ' height of 600 a 1200x800 picture gives 600 / 800 * 1200 = 900.
                     actwidth = CInt(herz / Orginal_Bmap.Size.Height * Orginal_Bmap.Size.Width)
@@ -587,7 +587,7 @@ Partial Public Class frmmain
             Dim cmbbutton As Button = CType(sender, Button)
             Try
                 ' read Bitmap
-                Orginal_Bmap = New Drawing.Bitmap(GdiPath(Tempfilename))
+                Orginal_Bmap = New Drawing.Bitmap(SystemPath(Tempfilename))
                 ' The direction depends on the control's Name, so renaming cmbRotleft changes
                 ' which way it turns.
                 If cmbbutton.Name = "cmbRotleft" Then
@@ -799,6 +799,8 @@ Partial Public Class frmmain
         ' LoadProject clears the selection first when the project's design is not in the list.
         If cboDesign_NT.SelectedIndex = -1 Then Exit Sub
         Designvorschau()
+        ' Stored now: Save_Project stores it too, but on closing only after the settings are saved.
+        Usersettings.Designname(SelProjekt, cboDesign_NT.SelectedItem.ToString)
     End Sub
 
     ' Stored as "True" or "False", the text cmbFileNew parses.

@@ -249,7 +249,7 @@ Public Class HtmlEdit
 
             ' Bitmap is opened only to read the size and is disposed right after, which releases
             ' the file it was loaded from.
-            Dim img As New Bitmap(GdiPath(pfad))
+            Dim img As New Bitmap(SystemPath(pfad))
 
             ' Mid drops the first character of SharedPath and backslashes become slashes, e.g.
             ' "\img\pool" gives "img/pool". The src stays relative to RootPath.

@@ -79,7 +79,8 @@ Public Class clsTranslation
         Dim nodelist As XmlNodeList = XmlDoc.SelectNodes("/langdoc/bytext/*")
         For Each node As XmlNode In nodelist
             Att = node.Attributes
-            CSVString += "bytext," + Att.Item(0).Value + "," + node.InnerText + vbCrLf
+            ' Commas become "#" here too, as in the ID texts below: keys such as "top, center" have one.
+            CSVString += "bytext," + Att.Item(0).Value.Replace(",", "#") + "," + node.InnerText.Replace(",", "#") + vbCrLf
         Next
 
         nodelist = XmlDoc.SelectNodes("/langdoc/byid/*")
@@ -126,8 +127,8 @@ Public Class clsTranslation
                 End If
                 If line(0) = "bytext" Then
                     .WriteStartElement("item")
-                    .WriteAttributeString("text", line(1))
-                    .WriteElementString("text", line(2))
+                    .WriteAttributeString("text", line(1).Replace("#", ","))
+                    .WriteElementString("text", line(2).Replace("#", ","))
                     .WriteEndElement()
                 Else
                     .WriteStartElement("item")

@@ -509,6 +509,7 @@ Partial Public Class frmmain
 
         ' A missing browser executable falls back to the file's default handler.
         If Not System.IO.File.Exists(pfad) Then pfad = String.Empty
+        filename = SystemPath(filename)
 
         If pfad = String.Empty Then
             Try
@@ -528,7 +529,7 @@ Partial Public Class frmmain
         ' Designvorschau
         Dim pfad As String = MyAppPath & "\Designs\" & cboDesign_NT.SelectedItem.ToString & ".jpg"
         If My.Computer.FileSystem.FileExists(pfad) Then
-            Dim myoriginal As New Bitmap(GdiPath(pfad))
+            Dim myoriginal As New Bitmap(SystemPath(pfad))
             PicBoxDesign.Image = Thumbnail_Proportional(myoriginal, 0, 203)
             ' Disposing releases the file lock that Bitmap holds on the preview image.
             myoriginal.Dispose()

@@ -103,7 +103,7 @@ Partial Public Class frmmain
 
         If Size = String.Empty Or Replace Then
             Try
-                Thumb = New Bitmap(GdiPath(FilePath))
+                Thumb = New Bitmap(SystemPath(FilePath))
                 ' A 640 by 480 picture gives "640 x 480".
                 Size = Format(Thumb.Width & " x " & Thumb.Height, "")
                 Add2ImgLstThumbs(Thumb, FilePath, Size, Replace)

@@ -72,7 +72,7 @@ Module pictureedit
         JPEGParam.Param(0) = New Imaging.EncoderParameter(Encoder.Quality, Qualitiy)
 
         ' The encoder is chosen by its position in the GetImageEncoders list, not by MIME type.
-        Image.Save(GdiPath(OutPutFile), JPEGCodec(1), JPEGParam)
+        Image.Save(SystemPath(OutPutFile), JPEGCodec(1), JPEGParam)
 
     End Sub
 
@@ -87,10 +87,11 @@ Module pictureedit
     End Function
 
     ''' <summary>
-    ''' GDI+ opens and writes picture files itself, past the runtime's path mapping, so the
-    ''' program's backslash paths reach it with the system's separator ("\" stays "\" on Windows).
+    ''' GDI+ and other programs (a browser) open files themselves, past the runtime's path mapping,
+    ''' so the program's backslash paths reach them with the system's separator ("\" stays "\" on
+    ''' Windows).
     ''' </summary>
-    Public Function GdiPath(ByVal FilePath As String) As String
+    Public Function SystemPath(ByVal FilePath As String) As String
         Return FilePath.Replace("\"c, IO.Path.DirectorySeparatorChar)
     End Function
 

@@ -52,4 +52,36 @@ Public Class StartTests
             CloseMain(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub VeryFirstStartAsksForTheProjectFolder()
+        Dim form As frmmain = Nothing
+        Dim folder As String = Nothing
+        Answering(Sub(f)
+                      folder = Root & "_chosen"
+                      CType(f, dlgProjectrootPath).txtProjectPathroot_NT.Text = folder
+                      Raise(CType(f, dlgProjectrootPath).cmbubern, "Click", False)
+                  End Sub, Sub() form = StartMain(RootPath:=""))
+        Try
+            Assert.Equal({"Project 1"}, Texts(ProjectList(form).Items))
+            Assert.True(Directory.Exists(Path.Combine(folder, "Project 1", "gallerydata", "gallery_1")))
+        Finally
+            CloseMain(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InfoBoxShowsTheVersion()
+        Dim form As frmmain = StartMain(Extra:="<URLS><ProgramVersion>2.0.7</ProgramVersion></URLS>")
+        Dim version As String = Nothing
+        Try
+            Answering(Sub(f)
+                          version = CType(f, Infobox).lblversion_NT.Text
+                          f.Close()
+                      End Sub, Sub() Raise(form.ts_Info, "Click"))
+        Finally
+            CloseMain(form)
+        End Try
+        Assert.Equal("Version: 2.0.7", version)
+    End Sub
 End Class

@@ -15,14 +15,15 @@ Public Module TestHost
     ''' Writes Usersettings.xml with the language file, the project root and Extra (more sections
     ''' inside Usersettings), then shows the default frmmain.
     ''' </summary>
-    Public Function StartMain(Optional ByVal Language As String = "LangENG.xml", Optional ByVal Extra As String = "") As frmmain
+    Public Function StartMain(Optional ByVal Language As String = "LangENG.xml", Optional ByVal Extra As String = "", Optional ByVal RootPath As String = Nothing) As frmmain
         Dim home As String = Path.Combine(Path.GetTempPath(), "gm2test_" & Guid.NewGuid.ToString("N"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", home)
         Directory.CreateDirectory(Path.Combine(home, "Gallerymanager", "2.0"))
         SettingsFile = Path.Combine(home, "Gallerymanager", "2.0", "Usersettings.xml")
         Root = Path.Combine(home, "projects")
+        If RootPath Is Nothing Then RootPath = Root
         File.WriteAllText(SettingsFile, "<?xml version=""1.0"" encoding=""utf-8""?><Usersettings><Global>" &
-            "<LanguageFileName>" & Language & "</LanguageFileName><Projectrootpath>" & Root & "</Projectrootpath>" &
+            "<LanguageFileName>" & Language & "</LanguageFileName><Projectrootpath>" & RootPath & "</Projectrootpath>" &
             "</Global><Flash_Buttonlabels /><Projects /><FTP />" & Extra & "</Usersettings>")
         Return ShowMain()
     End Function
