@@ -71,10 +71,7 @@ Public Class HomepageTests
         form.chklsthtmlfilename.SetItemChecked(1, False)
         Raise(form.chklsthtmlfilename, "Leave")
         form.txttitleofhomepage_NT.Text = "Our trip"
-        Answering(Sub(f)
-                      CType(f, ColorPickerForm).Preview.BackColor = Color.FromArgb(255, 204, 0)
-                      Raise(CType(f, ColorPickerForm).btnOK, "Click", False)
-                  End Sub, Sub() Raise(form.cmbhtmlbackcol, "Click"))
+        Answering(PickColour(Color.FromArgb(255, 204, 0)), Sub() Raise(form.cmbhtmlbackcol, "Click"))
         CloseMain(form)
 
         Dim project As String = Path.Combine(Root, "Project 1")

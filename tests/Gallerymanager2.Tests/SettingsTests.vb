@@ -4,10 +4,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub ChosenColourIsWrittenAsHex()
         Dim form As frmmain = StartMain()
-        Answering(Sub(f)
-                      CType(f, ColorPickerForm).Preview.BackColor = Color.FromArgb(18, 52, 86)
-                      Raise(CType(f, ColorPickerForm).btnOK, "Click", False)
-                  End Sub, Sub() Raise(form.cmbButtColor, "Click"))
+        Answering(PickColour(Color.FromArgb(18, 52, 86)), Sub() Raise(form.cmbButtColor, "Click"))
         Assert.Equal(Color.FromArgb(18, 52, 86).ToArgb, form.cmbButtColor.BackColor.ToArgb)
         CloseMain(form)
         Assert.Contains("&buttoncolor=0x123456&", ReadConfig("Project 1"))

@@ -127,6 +127,16 @@ Public Module TestHost
                End Sub
     End Function
 
+    ''' <summary>
+    ''' Handler for Answering: chooses Colour in the colour picker.
+    ''' </summary>
+    Public Function PickColour(ByVal Colour As Color) As Action(Of Form)
+        Return Sub(f As Form)
+                   CType(f, ColorPickerForm).Preview.BackColor = Colour
+                   Raise(CType(f, ColorPickerForm).btnOK, "Click", False)
+               End Sub
+    End Function
+
     Public Function NewPicture(ByVal Name As String, ByVal Width As Integer, ByVal Height As Integer) As String
         Dim file As String = Path.Combine(Path.GetTempPath(), "gm2pic_" & Guid.NewGuid.ToString("N"), Name)
         Directory.CreateDirectory(Path.GetDirectoryName(file))
