@@ -405,7 +405,7 @@ Partial Public Class frmmain
 #Region "Homepage Menu"
 
     Private Sub cmbMenunew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenunew.Click
-        If Menuname_taken() Then Exit Sub
+        If Menuname_rejected() Then Exit Sub
 
         ' Every language gets the entry, with "no" as its text, as AddGallery does for galleries.
         Dim c As Integer = ProjConfig.LngIndex
@@ -443,7 +443,7 @@ Partial Public Class frmmain
 
     Private Sub cmbMenurename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMenurename.Click
         If lstHpmenu_NT.SelectedIndex = -1 Then Exit Sub
-        If Menuname_taken() Then Exit Sub
+        If Menuname_rejected() Then Exit Sub
 
         Dim indx As Integer = lstHpmenu_NT.SelectedIndex
         ProjConfig.LngTexte.Hp_menuname.Item(indx) = txtnewmenu_NT.Text
@@ -454,7 +454,7 @@ Partial Public Class frmmain
     ''' <summary>
     ''' Shows message 0031 for an empty box and 0030 for a name the menu already has.
     ''' </summary>
-    Private Function Menuname_taken() As Boolean
+    Private Function Menuname_rejected() As Boolean
         If txtnewmenu_NT.Text = String.Empty Then
             MessageBox.Show(Translation.GetTextbyID("0031"), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return True
