@@ -325,17 +325,7 @@ Partial Public Class frmmain
             chklsthtmlfilename.SetItemChecked(chklsthtmlfilename.Items.IndexOf(filenamearray(intCounter)), True)
         Next
 
-        lstconnection_NT.Items.Clear()
-        lstconnection_NT.Items.AddRange(Usersettings.GetFTPConnections().ToArray)
-
-        lstconnection_NT.SelectedItem = Usersettings.Selected_FTP(SelProjekt, "")
-        ' A saved connection that no longer exists falls back to the first one. With none at all,
-        ' the server group is disabled.
-        If IsNothing(lstconnection_NT.SelectedItem) And lstconnection_NT.Items.Count > 0 Then
-            lstconnection_NT.SelectedIndex = 0
-        End If
-
-        If lstconnection_NT.Items.Count = 0 Then gbserverdata.Enabled = False
+        lstconnection_update(Usersettings.Selected_FTP(SelProjekt, ""))
     End Sub
 
     Private Sub Fillform()

@@ -427,14 +427,17 @@ Partial Public Class frmmain
     End Sub
 
     ''' <summary>
-    ''' Refills the list and selects Selected, else the first connection; with none the fields are
-    ''' emptied and the server group is disabled, as Parameter2form does.
+    ''' Refills the list and selects Selected. A connection that no longer exists falls back to the
+    ''' first one. With none at all, the fields are emptied and the server group is disabled.
     ''' </summary>
     Private Sub lstconnection_update(ByVal Selected As String)
         lstconnection_NT.Items.Clear()
         lstconnection_NT.Items.AddRange(Usersettings.GetFTPConnections().ToArray)
+
         lstconnection_NT.SelectedItem = Selected
-        If lstconnection_NT.SelectedIndex = -1 And lstconnection_NT.Items.Count > 0 Then lstconnection_NT.SelectedIndex = 0
+        If IsNothing(lstconnection_NT.SelectedItem) And lstconnection_NT.Items.Count > 0 Then
+            lstconnection_NT.SelectedIndex = 0
+        End If
         If lstconnection_NT.Items.Count = 0 Then
             For Each Box As TextBox In New TextBox() {txtServername_NT, txtPort_NT, txtUsername_NT, txtPassword_NT, txttargetfolder_NT}
                 Box.Text = String.Empty
