@@ -3,7 +3,8 @@ Public Class Directlink
     Public Shared Function Show(ByVal Linktext As String) As String
         Dim Dia As Directlink = New Directlink(Linktext)
         Try
-            Dia.ShowDialog()
+            ' After No the constructor has already closed (disposed) the dialog.
+            If Not Dia.IsDisposed Then Dia.ShowDialog()
             ' Response stays Nothing when the dialog is cancelled or closed without Apply, so the
             ' caller gets the original text back unchanged.
             If IsNothing(Dia.Response) Then

@@ -764,14 +764,18 @@ Partial Public Class frmmain
     End Sub
 
     Private Sub chkOptions_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkfavorits.CheckedChanged, chkhideborder.CheckedChanged, chknextbutton.CheckedChanged, chkoverview.CheckedChanged, chkpicturedownload.CheckedChanged, chkscrollbutton.CheckedChanged, chksearch.CheckedChanged, chkvideoprev.CheckedChanged
-        ProjConfig.Favorits = chkfavorits.Checked
-        ProjConfig.Hideborder = chkhideborder.Checked
-        ProjConfig.Nextbutton = chknextbutton.Checked
-        ProjConfig.Overview = chkoverview.Checked
-        ProjConfig.Picturedownload = chkpicturedownload.Checked
-        ProjConfig.Scrollbutton = chkscrollbutton.Checked
-        ProjConfig.Search = chksearch.Checked
-        ProjConfig.Videoprev = chkvideoprev.Checked
+        ' Only the box that changed: Parameter2form sets them one by one.
+        Dim Box As CheckBox = CType(sender, CheckBox)
+        Select Case Box.Name
+            Case "chkfavorits" : ProjConfig.Favorits = Box.Checked
+            Case "chkhideborder" : ProjConfig.Hideborder = Box.Checked
+            Case "chknextbutton" : ProjConfig.Nextbutton = Box.Checked
+            Case "chkoverview" : ProjConfig.Overview = Box.Checked
+            Case "chkpicturedownload" : ProjConfig.Picturedownload = Box.Checked
+            Case "chkscrollbutton" : ProjConfig.Scrollbutton = Box.Checked
+            Case "chksearch" : ProjConfig.Search = Box.Checked
+            Case "chkvideoprev" : ProjConfig.Videoprev = Box.Checked
+        End Select
     End Sub
 
     ''' <summary>

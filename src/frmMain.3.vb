@@ -209,6 +209,8 @@ Partial Public Class frmmain
             Catch ex As Exception
                 MessageBox.Show(Translation.GetTextbyID("0003"), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            ' Save_Project stores the field left by its focus change and the design as well.
+            Usersettings.Save()
 
             'Delete the preview.html
             Dim filepath As String = Usersettings.Projectrootpath("") & "\" & SelProjekt & "\preview.html"
@@ -297,6 +299,8 @@ Partial Public Class frmmain
         ' In reversed order the list shows storage order backwards, so selected display indices
         ' are turned into storage indices before folders or config are touched.
         If ProjConfig.Gallery_reversed Then list = Help_Method.LstIndices_reverse(list, lstGallery_NT.Items.Count)
+        ' MoveGalFolder and DelGallery expect the indices ascending; reversing made them descending.
+        list.Sort()
         ' MoveGalFolder gets the gallery count from before the deletion and runs before
         ' DelGallery, so the folders are shifted while the list and the gallery_N folders still
         ' match.

@@ -837,7 +837,7 @@ NoFtpInRegistryFound:
 
         'Benutzerconfig und laufende Config anpassen
         Usersettings.Projectrootpath(Newpath)
-        ProjConfig.ConfigPath = Newpath
+        ProjConfig.ConfigPath = Newpath & "\" & SelProjekt & GallFolder
 
         ' The old folder is deleted only after the settings point to the new one. A failed delete
         ' leaves old files behind and is ignored.

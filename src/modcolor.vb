@@ -91,9 +91,8 @@ Module modColor
     End Function
 
     Public Function SysColorToHex(ByVal Farbe As System.Drawing.Color) As String
-        SysColorToHex = System.Drawing.ColorTranslator.ToHtml(Farbe)
-        ' Drops the leading "#", e.g. "#FF8000" becomes "FF8000".
-        SysColorToHex = Mid$(SysColorToHex, 2, 6)
+        ' "RRGGBB", e.g. "FF8000"; ToHtml would give a known colour's name.
+        SysColorToHex = Farbe.R.ToString("X2") & Farbe.G.ToString("X2") & Farbe.B.ToString("X2")
     End Function
 
     Public Function HexToSysColor(ByVal MyHex As String) As System.Drawing.Color

@@ -38,8 +38,19 @@ Public Class GalleryTests
         Raise(form.cmbGalrename, "Click")
         Assert.Equal({"third", "last"}, Names(form.lstGallery_NT))
         Assert.False(Directory.Exists(Path.Combine(data, "gallery_3")))
+
+        ' Reversed, the top two shown are the last two stored.
+        form.txtnewGal_NT.Text = "fourth"
+        Raise(form.cmbGalnew, "Click")
+        form.optgalleryreverse_True.Checked = True
+        SelectOnly(form.lstGallery_NT, 0)
+        form.lstGallery_NT.SetSelected(1, True)
+        Answering(Reply(DialogResult.Yes), Sub() Raise(form.cmbGalDel, "Click"))
+        Assert.Equal({"third"}, Names(form.lstGallery_NT))
+        Assert.True(File.Exists(Path.Combine(data, "gallery_1", "third.jpg")))
+        Assert.False(Directory.Exists(Path.Combine(data, "gallery_2")))
         CloseMain(form)
-        Assert.Contains("&galleryname=third|last&", ReadConfig("Project 1"))
+        Assert.Contains("&galleryname=third&", ReadConfig("Project 1"))
     End Sub
 
     <Fact>
@@ -53,6 +64,9 @@ Public Class GalleryTests
         Assert.Contains("&gallery_text=<b>Sea</b>&", ReadConfig("Project 1"))
 
         form = ShowMain()
+        ' No keeps the description, and the program goes on.
+        Assert.Equal(1, Answering(Reply(DialogResult.No), Sub() Raise(form.cmbgaldirectlink, "Click")))
+        Assert.True(form.Enabled)
         ' Replacing the description asks first (message 0027), then the link dialog opens.
         Assert.Equal(2, Answering(Sub(f)
                                       If TypeOf f Is Directlink Then

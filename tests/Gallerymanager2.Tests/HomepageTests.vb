@@ -53,10 +53,13 @@ Public Class HomepageTests
         form.optfixtsize.Checked = True
         form.txtgallerywidth_NT.Text = "600"
         Raise(form.txtgallerywidth_NT, "Leave")
-        form.txtgalleryhight_NT.Text = "400"
-        Raise(form.txtgalleryhight_NT, "Leave")
         form.cboflashalignment_NT.SelectedIndex = 0
+        ' Still in the box on closing: saving the project leaves it.
+        form.TabControl.SelectedTab = form.Tabhtml
+        form.txtgalleryhight_NT.Focus()
+        form.txtgalleryhight_NT.Text = "400"
         CloseMain(form)
+        Assert.Contains("<Html_Flashheight>400</Html_Flashheight>", File.ReadAllText(SettingsFile))
 
         Dim page As String = File.ReadAllText(Path.Combine(Root, "Project 1", "index.htm"))
         Assert.Contains("<div id=""flashposition"">", page)
@@ -71,14 +74,14 @@ Public Class HomepageTests
         form.chklsthtmlfilename.SetItemChecked(1, False)
         Raise(form.chklsthtmlfilename, "Leave")
         form.txttitleofhomepage_NT.Text = "Our trip"
-        Answering(PickColour(Color.FromArgb(255, 204, 0)), Sub() Raise(form.cmbhtmlbackcol, "Click"))
+        Answering(PickColour(Color.White), Sub() Raise(form.cmbhtmlbackcol, "Click"))
         CloseMain(form)
 
         Dim project As String = Path.Combine(Root, "Project 1")
         Assert.False(File.Exists(Path.Combine(project, "index.html")))
         Dim page As String = File.ReadAllText(Path.Combine(project, "index.htm"))
         Assert.Contains("<title>Our trip</title>", page)
-        Assert.Contains("background-color: #FFCC00;", page)
+        Assert.Contains("background-color: #FFFFFF;", page)
         Assert.Contains("width=""100%"" height=""100%""", page)
 
         form = ShowMain()

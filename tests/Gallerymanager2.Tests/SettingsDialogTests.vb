@@ -72,6 +72,8 @@ Public Class SettingsDialogTests
     Public Sub GalleryPathIsMoved()
         Dim form As frmmain = StartMain()
         Dim moved As String = Root & "_moved"
+        form.txtnewGal_NT.Text = "second"
+        Raise(form.cmbGalnew, "Click")
         Try
             InSettings(form, Sub(dialog) Raise(dialog.cmbChGalleryPath, "Click", False),
                        Sub(f)
@@ -82,7 +84,7 @@ Public Class SettingsDialogTests
             CloseMain(form)
         End Try
         Assert.False(Directory.Exists(Root))
-        Assert.Contains("&galleryname=gallery 1&", File.ReadAllText(Path.Combine(moved, "Project 1", "gallerydata", "config_0.txt")))
+        Assert.Contains("&galleryname=gallery 1|second&", File.ReadAllText(Path.Combine(moved, "Project 1", "gallerydata", "config_0.txt")))
         Assert.Contains("<Projectrootpath>" & moved & "</Projectrootpath>", File.ReadAllText(SettingsFile))
     End Sub
 End Class

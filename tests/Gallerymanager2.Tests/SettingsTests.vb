@@ -4,10 +4,11 @@ Public Class SettingsTests
     <Fact>
     Public Sub ChosenColourIsWrittenAsHex()
         Dim form As frmmain = StartMain()
-        Answering(PickColour(Color.FromArgb(18, 52, 86)), Sub() Raise(form.cmbButtColor, "Click"))
-        Assert.Equal(Color.FromArgb(18, 52, 86).ToArgb, form.cmbButtColor.BackColor.ToArgb)
+        ' A known colour, which has a name.
+        Answering(PickColour(Color.Black), Sub() Raise(form.cmbButtColor, "Click"))
+        Assert.Equal(Color.Black.ToArgb, form.cmbButtColor.BackColor.ToArgb)
         CloseMain(form)
-        Assert.Contains("&buttoncolor=0x123456&", ReadConfig("Project 1"))
+        Assert.Contains("&buttoncolor=0x000000&", ReadConfig("Project 1"))
     End Sub
 
     <Fact>
@@ -57,6 +58,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub OptionsAndRemovalsComeBackWhenReopened()
         Dim form As frmmain = StartMain()
+        ' Loading sets hideborder before search, so a change of one must not reset the other.
+        form.chkhideborder.Checked = True
         form.chksearch.Checked = True
         form.chkfavorits.Checked = False
         form.optpicreverse_True.Checked = True
@@ -65,6 +68,7 @@ Public Class SettingsTests
 
         form = ShowMain()
         Try
+            Assert.True(form.chkhideborder.Checked)
             Assert.True(form.chksearch.Checked)
             Assert.False(form.chkfavorits.Checked)
             Assert.True(form.optpicreverse_True.Checked)
