@@ -803,8 +803,6 @@ Partial Public Class frmmain
         ' LoadProject clears the selection first when the project's design is not in the list.
         If cboDesign_NT.SelectedIndex = -1 Then Exit Sub
         Designvorschau()
-        ' Stored now: Save_Project stores it too, but on closing only after the settings are saved.
-        Usersettings.Designname(SelProjekt, cboDesign_NT.SelectedItem.ToString)
     End Sub
 
     ' Stored as "True" or "False", the text cmbFileNew parses.
