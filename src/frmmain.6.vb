@@ -222,7 +222,12 @@ Partial Public Class frmmain
                 chkfavorits.Checked = False
             End If
 
-            If .Overview Then chkoverview.Checked = True
+            If .Overview Then
+                chkoverview.Checked = True
+            Else
+                chkoverview.Checked = False
+            End If
+
             If .Videoprev Then
                 chkvideoprev.Checked = True
             Else

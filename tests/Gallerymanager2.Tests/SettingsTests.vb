@@ -15,7 +15,9 @@ Public Class SettingsTests
     Public Sub AddedProjectIsCreatedAndSelected_TakenNameChangesNothing()
         Dim form As frmmain = StartMain()
         Try
+            form.chkoverview.Checked = True
             Answering(Reply(DialogResult.OK, "Hol:iday"), Sub() Raise(form.ts_addproject, "Click"))
+            Assert.False(form.chkoverview.Checked)
             Assert.Equal({"Project 1", "Holiday"}, ProjectList(form).Items.Cast(Of String).ToArray)
             Assert.Equal("Holiday", ProjectList(form).SelectedItem)
             Assert.Equal({"gallery 1"}, form.lstGallery_NT.Items.Cast(Of String).ToArray)
