@@ -280,16 +280,14 @@ Partial Public Class frmmain
         Else
             optcreateSP_False.Checked = True
         End If
-        ' The boxes show a fixed size; a full size ("100%") leaves them empty.
-        Dim Breite As String = Usersettings.Html_Flashwidth(SelProjekt, "")
-        Dim Hoehe As String = Usersettings.Html_Flashheight(SelProjekt, "")
-        If InStr(Breite & Hoehe, "%") > 0 Then Breite = String.Empty : Hoehe = String.Empty
-        txtgallerywidth_NT.Text = Breite
-        txtgalleryhight_NT.Text = Hoehe
         'fulls flash size
+        ' The boxes show a fixed size, filled before the option stores them; a full size ("100%") leaves them empty.
         If InStr(Usersettings.Html_Flashwidth(SelProjekt, ""), "%") > 0 Or InStr(Usersettings.Html_Flashheight(SelProjekt, ""), "%") > 0 Then
+            txtgallerywidth_NT.Text = String.Empty : txtgalleryhight_NT.Text = String.Empty
             optfullsize.Checked = True
         Else
+            txtgallerywidth_NT.Text = Usersettings.Html_Flashwidth(SelProjekt, "")
+            txtgalleryhight_NT.Text = Usersettings.Html_Flashheight(SelProjekt, "")
             optfixtsize.Checked = True
         End If
 
