@@ -60,7 +60,7 @@ Public Class Browserselection
             Dim val As String = Trim(prodinfo.ProductName)
             If val = String.Empty Then
                 val = System.IO.Path.GetFileName(location)
-            ElseIf val.Contains("icrosoft") Or val.Contains("indows") Then
+            ElseIf System.IO.Path.GetFileName(location).ToLower = "iexplore.exe" Then
                 val = "Internet Explorer"
             End If
 

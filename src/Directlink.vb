@@ -1,5 +1,7 @@
 Public Class Directlink
     Protected Response As String
+    ' The web prefix of the link being edited, added back by Apply.
+    Private Webprefix As String = "http://"
     Public Shared Function Show(ByVal Linktext As String) As String
         Dim Dia As Directlink = New Directlink(Linktext)
         Try
@@ -51,6 +53,11 @@ Public Class Directlink
             Linktext = Replace(Linktext, "http://", "")
             Me.opthyperlink.Checked = True
         End If
+        If Linktext.IndexOf("https://") <> -1 Then
+            Linktext = Replace(Linktext, "https://", "")
+            Webprefix = "https://"
+            Me.opthyperlink.Checked = True
+        End If
         Me.txtlinkadress_NT.Text = Linktext
         Me.txtlinkadress_NT.Select()
         Me.txtlinkadress_NT.SelectionStart = Me.txtlinkadress_NT.Text.Length()
@@ -78,7 +85,7 @@ Public Class Directlink
                 MessageBox.Show(My.Forms.frmmain.Translation.GetTextbyID("0038", ""), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            prot = "http://"
+            prot = Webprefix
         Else
             ' An e-mail address needs both "@" and "."; a hyperlink only needs ".".
             If Address.IndexOf("@") = -1 Or Address.IndexOf(".") = -1 Then

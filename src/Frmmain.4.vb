@@ -102,6 +102,7 @@ Partial Public Class frmmain
                     Try
                         My.Computer.FileSystem.CopyFile(iBitmap, strTarget, True)
                     Catch ex As Exception
+                        Filelist.Remove(newiBitmap)
                         MessageBox.Show(Translation.GetTextbyID("0008", newiBitmap), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 

@@ -144,10 +144,11 @@ Module Help_Method
                     inew = CInt(Indexe(i)) - 1
 
 
-                    If inew < 0 Then inew = 0
+                    If inew < i Then inew = i
 
-                    ' Each item goes one slot earlier, clamped at 0. With five galleries and index
-                    ' 2 selected, the result is [0,2,1,3,4].
+                    ' Each item goes one slot earlier, but not above the items already placed, so
+                    ' selected galleries at the top stay. With five galleries and index 2
+                    ' selected, the result is [0,2,1,3,4].
                     tmpAL_complete.Insert(inew, tempq.Dequeue)
                 Next
 
@@ -165,9 +166,10 @@ Module Help_Method
                 For i = 0 To Indexe.Count - 1
                     Try
                         ' Deleted folders are simply dropped from the list; the renaming below
-                        ' closes the gap.
+                        ' closes the gap. A folder that is not there counts as deleted; any other
+                        ' failure stops here, before folders are renamed and the list changes.
                         My.Computer.FileSystem.DeleteDirectory(Gallerypfad & "\gallery_" & (CInt(tempq.Dequeue) + 1).ToString, Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-                    Catch ex As Exception
+                    Catch ex As IO.DirectoryNotFoundException
 
                     End Try
 

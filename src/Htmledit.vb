@@ -55,7 +55,7 @@ Public Class HtmlEdit
 
         ' Centered text is stored wrapped in a p tag. Only that exact opening tag is stripped
         ' here, and FormClosed wraps the text again while Align_Center is set.
-        If _Edittext.StartsWith("<p") Then
+        If _Edittext.StartsWith("<p align=""center"">") Then
             Align_Center = True
             _Edittext = Replace(_Edittext, "<p align=""center"">", "")
             _Edittext = Replace(_Edittext, "</p>", "")
@@ -234,7 +234,7 @@ Public Class HtmlEdit
             ' The name is lowercased, and CopyFile overwrites a file of the same name in the
             ' shared folder.
             Dim SelectedName As String = IO.Path.GetFileName(SelectedFile).ToLower
-            Dim pfad As String = _RootPath & "\" & _SharedPath & "\" & SelectedName
+            Dim pfad As String = _RootPath & _SharedPath & "\" & SelectedName
 
 
             'copy the selected file to shared-folder

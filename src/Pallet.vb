@@ -30,24 +30,28 @@ Public Class Pallet
     End Sub
 
     Private Sub pallet_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        ' Drawn on the paint event's Graphics, which stays valid when the handle is recreated.
+        g = e.Graphics
         For i As Integer = 1 To 216
             ' Cell origin is ((col - 1) * 24 + 2, (row - 1) * 16 + 2), e.g. column 3, row 2 starts
             ' at (50, 18).
-            g.FillRectangle(New SolidBrush(pallet_colors(i).a), (pallet_colors(i)._x - 1) * 24 + 2, (pallet_colors(i)._y - 1) * 16 + 2, 20, 12)
+            Using Brush As New SolidBrush(pallet_colors(i).a)
+                g.FillRectangle(Brush, (pallet_colors(i)._x - 1) * 24 + 2, (pallet_colors(i)._y - 1) * 16 + 2, 20, 12)
+            End Using
             If i = selected Then framePen = New Pen(Color.Black, 2) : pen2 = New Pen(Color.White, 1) Else _
 framePen = New Pen(Color.Gray, 1) : pen2 = New Pen(Color.Gray, 1)
             g.DrawRectangle(framePen, (pallet_colors(i)._x - 1) * 24 + 2, (pallet_colors(i)._y - 1) * 16 + 2, 20, 12)
             g.DrawRectangle(pen2, (pallet_colors(i)._x - 1) * 24 + 2, (pallet_colors(i)._y - 1) * 16 + 2, 19, 11)
+            framePen.Dispose()
+            pen2.Dispose()
         Next
 
     End Sub
 
     Private Sub pallet_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         For i As Integer = 1 To 216
-            ' The hit box is 16 px high against a 12 px swatch. A click on the shared edge matches
-            ' two rows, so the lower one wins and the event fires twice. Clicks outside every cell
-            ' change nothing.
-            If ((pallet_colors(i)._x - 1) * 24 + 2 <= e.X) And ((pallet_colors(i)._x - 1) * 24 + 2 + 20 >= e.X) And ((pallet_colors(i)._y - 1) * 16 + 2 <= e.Y) And ((pallet_colors(i)._y - 1) * 16 + 2 + 16 >= e.Y) Then
+            ' The hit box is the 20 by 12 px swatch. Clicks outside every cell change nothing.
+            If ((pallet_colors(i)._x - 1) * 24 + 2 <= e.X) And ((pallet_colors(i)._x - 1) * 24 + 2 + 20 >= e.X) And ((pallet_colors(i)._y - 1) * 16 + 2 <= e.Y) And ((pallet_colors(i)._y - 1) * 16 + 2 + 12 >= e.Y) Then
                 selected = i
                 Invalidate()
                 RaiseEvent selectedChanged()

@@ -583,7 +583,7 @@ Public Class clsConfig
             Case Direction.MoveUp
                 For Counter = 0 To Indexe.Count - 1
                     varIndex = Indexe(Counter) - 1
-                    If varIndex < 0 Then varIndex = 0
+                    If varIndex < Counter Then varIndex = Counter
                     sArray.Insert(varIndex, Queuearray.Dequeue)
                     KeyArray.Add(varIndex)
                 Next
@@ -624,7 +624,7 @@ Public Class clsConfig
             Case Direction.MoveUp
                 For Counter = 0 To Indexe.Count - 1
                     varIndex = Indexe(Counter) - 1
-                    If varIndex < 0 Then varIndex = 0
+                    If varIndex < Counter Then varIndex = Counter
                     sArray.Insert(varIndex, Queuearray.Dequeue)
                     KeyArray.Add(varIndex)
                 Next
@@ -656,7 +656,7 @@ Public Class clsConfig
         Dim tmpIndexe As Integer
         Dim endIndexe As Integer
         Try
-            varCollection = My.Computer.FileSystem.GetFiles(m_ConfigPath, FileIO.SearchOption.SearchTopLevelOnly, "config_?.txt")
+            varCollection = My.Computer.FileSystem.GetFiles(m_ConfigPath, FileIO.SearchOption.SearchTopLevelOnly, "config_*.txt")
         Catch ex As Exception
             Throw ex
         End Try
@@ -668,7 +668,8 @@ Public Class clsConfig
                 ConfigFiles.Add(line)
             End If
         Next
-        ConfigFiles.Sort() 'config_0 first: the folder listing is not sorted on every system
+        'In number order (config_2 before config_10): the folder listing is not sorted on every system
+        ConfigFiles = New ArrayList(ConfigFiles.ToArray.OrderBy(Function(f) f.ToString.Length).ThenBy(Function(f) f.ToString).ToArray)
         If ConfigFiles.Count = 0 Then  'Datei fehlerhaft
             Throw New Exception("Fehler beim Einlesend er Projektdaten")
         End If

@@ -47,8 +47,10 @@ Public Class clsTranslation
     Public Function GetTextbyText(ByVal Text As String) As String
         Dim Buf As String = "N/A"
         ' Matches only an item whose text attribute equals the current text exactly. With no match
-        ' the result is "N/A", and callers assign it unchanged.
-        Dim String1 As String = "/langdoc/bytext/item[@text =" + Chr(34) + Text + Chr(34) + "]/text"
+        ' the result is "N/A", and callers assign it unchanged. A text holding a double quote is
+        ' put in single quotes.
+        Dim Quote As String = If(Text.Contains(Chr(34)), "'", Chr(34))
+        Dim String1 As String = "/langdoc/bytext/item[@text =" + Quote + Text + Quote + "]/text"
         Dim node As XmlNode = XmlDoc.SelectSingleNode(String1)
         If Not IsNothing(node) Then
             Buf = node.InnerText
@@ -103,6 +105,7 @@ Public Class clsTranslation
         On Error Resume Next
         Dim writer As New XmlTextWriter(Xmlfile, System.Text.Encoding.UTF8)
         Dim bytextsection As Boolean = False
+        Dim byidsection As Boolean = False
         Dim InFile As StreamReader
         Dim line() As String
 
@@ -116,13 +119,14 @@ Public Class clsTranslation
             Do
                 line = Split(InFile.ReadLine(), ",")
                 ' Rows must be grouped as Export_csv writes them: bytext rows first, then byid
-                ' rows. The byid element opens only on the switch out of a bytext section.
+                ' rows. The byid element opens at the first byid row, after closing bytext.
                 If line(0) = "bytext" And bytextsection = False Then
                     bytextsection = True
                     .WriteStartElement("bytext")
-                ElseIf line(0) = "byid" And bytextsection = True Then
+                ElseIf line(0) = "byid" And byidsection = False Then
+                    If bytextsection Then .WriteEndElement()
                     bytextsection = False
-                    .WriteEndElement()
+                    byidsection = True
                     .WriteStartElement("byid")
                 End If
                 If line(0) = "bytext" Then

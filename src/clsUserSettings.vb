@@ -1,4 +1,5 @@
 Imports System.Xml
+Imports System.Security.Cryptography
 
 ''' <summary>
 ''' Reads and writes user settings in one XML document held in memory; nothing reaches disk until
@@ -443,10 +444,19 @@ Public Class clsUserSettings
         Return x
     End Function
 
+    ''' <summary>
+    ''' The password is stored encrypted for the current user; one stored in clear text by an
+    ''' earlier version is read as it stands.
+    ''' </summary>
     Public Function Ftp_Password(ByVal Name As String, Optional ByVal Value As String = "") As String
         Dim Xpath As String = "/Usersettings/FTP/Connection[Name = """ & Name & """]/Ftp_Password"
         Dim x As String = String.Empty
+        If Value <> String.Empty Then Value = Convert.ToBase64String(ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(Value), Nothing, DataProtectionScope.CurrentUser))
         x = SETorGET_Value(Xpath, Value, String.Empty)
+        Try
+            x = System.Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(x), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+        End Try
         Return x
     End Function
 

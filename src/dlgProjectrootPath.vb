@@ -56,7 +56,7 @@ Public Class dlgProjectrootPath
     ''' instead, so the dialog can only be left through its buttons.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        If m.Msg = WM_SYSCOMMAND And m.WParam.ToInt32() = SC_CLOSE Then
+        If m.Msg = WM_SYSCOMMAND AndAlso (m.WParam.ToInt64() And &HFFF0) = SC_CLOSE Then
             System.Windows.Forms.MessageBox.Show(frmmain.Translation.GetTextbyID("0049", ""), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
             MyBase.WndProc(m)

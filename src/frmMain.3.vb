@@ -32,21 +32,22 @@ Partial Public Class frmmain
             Select Case argument.Remove(0, 1) 'delete the "/" or "-" argument char
                 Case "dU"
                     Try
-                        ' Any failure is swallowed, so the message below shows even when the
-                        ' constructor threw.
+                        ' A failure is shown instead of the message.
                         Usersettings = New clsUserSettings(Usersettingpath, True)
+                        MessageBox.Show("User settings are deleted!", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message, "Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
-                    MessageBox.Show("User settings are deleted!", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Case "dC"
                     If Not IsAdmin() Then
                         MessageBox.Show("To delete the common settings administrator rights are require!", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     Else
                         Try
                             CommonSettings = New clsCommonSettings(Commonsettingpath, True)
+                            MessageBox.Show("Common settings are deleted!", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message, "Settings", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
-                        MessageBox.Show("Common settings are deleted!", "Settings", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                 Case "admin"
                     'Set all ftp options for the administrator
@@ -138,7 +139,7 @@ Partial Public Class frmmain
 
         ' With no designs an error is shown and the design list stays empty, but startup
         ' continues.
-        If Designslist Is Nothing Or Designslist.Count = 0 Then
+        If Designslist Is Nothing OrElse Designslist.Count = 0 Then
             MessageBox.Show(Translation.GetTextbyID("0001"), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             cboDesign_NT.Items.AddRange(Designslist.ToArray)
@@ -532,6 +533,8 @@ Partial Public Class frmmain
 
         Dim indx As Integer
         indx = lstGallery_NT.SelectedIndex
+        ' Nothing selected, e.g. while the list is refilled: the cleared views stay empty.
+        If indx = -1 Then Exit Sub
         If ProjConfig.Gallery_reversed Then indx = Help_Method.LstIndex_reverse(indx, lstGallery_NT.Items.Count)
 
         'Update Code

@@ -56,7 +56,7 @@ Public Class frmlangcreate
 
     Private Sub cmbdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbdel.Click
         If lstlang_NT.SelectedItems.Count = 0 Then
-            MessageBox.Show(frmmain.Translation.GetTextbyID("0017", ""), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(frmmain.Translation.GetTextbyID("0022", ""), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
@@ -109,6 +109,11 @@ Public Class frmlangcreate
 
     Private Sub cmbnewlang_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbnewlang.Click
 
+        ' The new language takes the labels of the selected one.
+        If lstlang_NT.SelectedItems.Count = 0 Then
+            MessageBox.Show(frmmain.Translation.GetTextbyID("0022", ""), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim MyText As String = frmmain.Translation.GetTextbyID("0018", "")
         Dim MyLang As String = Inputdialog.Show(MyText, frmmain.Translation.GetTextbyText("add language"), String.Empty)
         If MyLang = String.Empty Then Exit Sub

@@ -408,13 +408,14 @@ Partial Public Class frmmain
             Dim ProjektSWFName As String = "gallerymanager.swf"
 
             ' Every design is copied under the fixed name gallerymanager.swf, overwriting the
-            ' previous one. A failed copy is ignored.
+            ' previous one. A failed copy is reported.
             Dim Targetpath As String = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder & "\" & ProjektSWFName
             SourceFileName = MyAppPath & "\Designs\" & cboDesign_NT.SelectedItem.ToString & ".swf"
             ' Datei kopieren, wird überschrieben, wenn Ziel bereits vorhanden:
             Try
                 My.Computer.FileSystem.CopyFile(SourceFileName, Targetpath, True)
             Catch ex As Exception
+                MessageBox.Show(Translation.GetTextbyID("0008", ProjektSWFName), "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If

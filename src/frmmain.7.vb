@@ -382,12 +382,12 @@ Partial Public Class frmmain
     End Sub
 
     ''' <summary>
-    ''' Returns half of a numeric string, so "600" gives "300". Val reads leading digits only, so
-    ''' text without them gives "0".
+    ''' Returns half of a numeric string, so "600" gives "300" and "601" "300.5" in any culture. Val
+    ''' reads leading digits only, so text without them gives "0".
     ''' </summary>
     Private Function str_halb(ByVal Value As String) As String
         Dim Zahl As Integer = CInt(Val(Value))
-        Return Zahl * 0.5
+        Return (Zahl * 0.5).ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 
 #Region "FTP tab"
@@ -670,6 +670,7 @@ Partial Public Class frmmain
             'Projekt anlegen
             Projectname = My.Computer.FileSystem.GetFileInfo(Selected_Folder).Name
             Projectname = AddProject_auto(Projectname)
+            If Projectname = String.Empty Then Exit Sub
             Import_Projektkopieren_R1(Selected_Folder, Projectname)
             ts_cboproject_NT.Items.Add(Projectname)
             ts_cboproject_NT.SelectedItem = Projectname
@@ -688,6 +689,7 @@ Partial Public Class frmmain
                 Projectname = String.Empty
                 Projectname = My.Computer.FileSystem.GetFileInfo(folder).Name
                 Projectname = AddProject_auto(Projectname)
+                If Projectname = String.Empty Then Continue For
                 Import_Projektkopieren_R1(folder, Projectname)
                 ts_cboproject_NT.Items.Add(Projectname)
             End If
@@ -736,13 +738,14 @@ Partial Public Class frmmain
 
         If Ergebnis(1) <> String.Empty Then Usersettings.Html_Titel(Projectname, Ergebnis(1))
 
-        ' These deletions come after ImportConfR1, which is handed the copied folder.
+        ' These deletions come after ImportConfR1, which is handed the copied folder. A file that is
+        ' not there is skipped.
         Try
             'Löscht die Ausgabedateien
-            My.Computer.FileSystem.DeleteFile(GFolder & "\index.htm")
-            My.Computer.FileSystem.DeleteFile(GFolder & "\index.html")
-            My.Computer.FileSystem.DeleteFile(GFolder & "\gallerymanager.swf")
-            My.Computer.FileSystem.DeleteFile(GFolder & "\config.txt")
+            System.IO.File.Delete(GFolder & "\index.htm")
+            System.IO.File.Delete(GFolder & "\index.html")
+            System.IO.File.Delete(GFolder & "\gallerymanager.swf")
+            System.IO.File.Delete(GFolder & "\config.txt")
         Catch ex As Exception
         End Try
 
@@ -794,6 +797,7 @@ NoFtpInRegistryFound:
             'Projekt anlegen
             Projectname = My.Computer.FileSystem.GetFileInfo(Sel_Project).Name
             Projectname = AddProject_auto(Projectname)
+            If Projectname = String.Empty Then Exit Sub
             Projektkopieren_R2(Sel_Project, Projectname)
             ts_cboproject_NT.Items.Add(Projectname)
             ts_cboproject_NT.SelectedItem = Projectname

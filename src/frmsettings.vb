@@ -21,12 +21,14 @@ Public Class frmsettings
         lsvApplang.Columns.Add(frmmain.Translation.GetTextbyText("version"), 50, HorizontalAlignment.Center)
         lsvApplang.Columns.Add(frmmain.Translation.GetTextbyText("translator"), 115, HorizontalAlignment.Left)
 
+        ' settings
+        tb_Jpgcomp.Value = Integer.Parse(frmmain.Usersettings.JPEG_Compression(""))
+
         Dim Langfiles As ObjectModel.ReadOnlyCollection(Of String)
 
         Try
             ' If the Language folder cannot be read, or holds no Lang*.xml file, loading stops
-            ' here, and the current-language label and the quality slider keep their designer
-            ' values.
+            ' here, and the current-language label keeps its designer value.
             Langfiles = My.Computer.FileSystem.GetFiles(LngFilepath, FileIO.SearchOption.SearchTopLevelOnly, "Lang*.xml")
         Catch ex As Exception
 
@@ -50,7 +52,12 @@ Public Class frmsettings
         For Each lang As String In Langfiles
             filename = System.IO.Path.GetFileName(lang)
 
-            XmlHeader = ReadXmlHeader(lang)
+            Try
+                XmlHeader = ReadXmlHeader(lang)
+            Catch ex As Exception
+                ' A malformed language file is left out of the list.
+                Continue For
+            End Try
 
             FileItem = New ListViewItem(filename)
             lsvApplang.Items.Add(FileItem)
@@ -67,9 +74,6 @@ Public Class frmsettings
         lsvApplang.EndUpdate()
 
         lblcurrentlangout_NT.Text = frmmain.Usersettings.LanguageFileName("")
-
-        ' settings
-        tb_Jpgcomp.Value = Integer.Parse(frmmain.Usersettings.JPEG_Compression(""))
 
     End Sub
 
@@ -121,7 +125,7 @@ Public Class frmsettings
         Try
             xmlDoc.Load(XmlFilepath)
         Catch ex As Exception
-            Throw ex
+            Throw
         End Try
 
         Dim xnode As XmlNode

@@ -108,7 +108,7 @@ Module modColor
     End Function
     Public Function HexToSysColor_html(ByVal MyHex As String) As Color
         If MyHex = String.Empty Or MyHex = "no" Then Exit Function
-        Dim tmpcolor As Color = Drawing.ColorTranslator.FromHtml(MyHex)
+        Dim tmpcolor As Color
         Try
             tmpcolor = Drawing.ColorTranslator.FromHtml(MyHex)
         Catch ex As Exception

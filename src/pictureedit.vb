@@ -23,7 +23,7 @@ Module pictureedit
 
             g.InterpolationMode = InterpolationMode.HighQualityBicubic
 
-            g.DrawImage(SrcPicture, New Rectangle(New Point(0, 0), size), New Rectangle(New Point(0, 0), SrcPicture.Size), GraphicsUnit.Pixel)
+            g.DrawImage(SrcPicture, New Rectangle(New Point(0, 0), size), 0, 0, SrcPicture.Width, SrcPicture.Height, GraphicsUnit.Pixel, Attributes)
 
             g.Dispose()
             Attributes.Dispose()

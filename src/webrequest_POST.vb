@@ -20,9 +20,11 @@ End Class 'RequestState
 Class WebRequest_POST
     Private m_url As String
     ''' <summary>
-    ''' Shared by all instances, so every call resets and waits on the same event.
+    ''' One per instance, so each call waits only for its own request body.
     ''' </summary>
-    Public Shared allDone As New ManualResetEvent(False)
+    Public allDone As New ManualResetEvent(False)
+    ' An error of ReadCallback, rethrown on the calling thread.
+    Private m_Error As Exception
     Private m_PostVariable As String
 
 
@@ -58,6 +60,7 @@ Class WebRequest_POST
         ' Blocks until ReadCallback has written and closed the request stream; the response is
         ' only requested after that.
         allDone.WaitOne()
+        If m_Error IsNot Nothing Then Throw m_Error
 
         Dim response As WebResponse = Nothing
         Try
@@ -98,8 +101,10 @@ Class WebRequest_POST
         Try
             streamResponse = request.EndGetRequestStream(asynchronousResult)
         Catch ex As WebException
-
-            Throw ex
+            ' Handed to the waiting thread; thrown here it would end the process.
+            m_Error = ex
+            allDone.[Set]()
+            Return
         End Try
 
         Dim postdata As [String] = m_PostVariable

@@ -10,6 +10,10 @@ Public Class ConfigTests
         config.AddLanguage("English")
         config.AddGallery("Trip & Co")
         config.AddLanguage("Deutsch", "English")
+        For i As Integer = 3 To 11
+            config.AddLanguage("L" & i, "English")
+        Next
+        config.LngIndex = 1
         config.LngTexte.Galleryname(0) = "Reise"
         config.LngTexte.Hp_menuname.Add("Kontakt")
         config.LngTexte.Hp_menutext.Add("no")
@@ -21,7 +25,7 @@ Public Class ConfigTests
         config.WriteConfig()
 
         Dim loaded As New clsConfig(Folder, True)
-        Assert.Equal({"English", "Deutsch"}, loaded.Languages.Cast(Of String).ToArray)
+        Assert.Equal({"English", "Deutsch", "L3", "L4", "L5", "L6", "L7", "L8", "L9", "L10", "L11"}, loaded.Languages.Cast(Of String).ToArray)
         Assert.Equal({"Trip & Co"}, loaded.LngTexte.Galleryname.Cast(Of String).ToArray)
         loaded.LngIndex = 1
         Assert.Equal({"Reise"}, loaded.LngTexte.Galleryname.Cast(Of String).ToArray)

@@ -27,11 +27,14 @@ Public Class FtpTabTests
         Assert.Contains("<Ftp_port>65535</Ftp_port>", settings)
         Assert.Contains("<Ftp_Srvpath>www</Ftp_Srvpath>", settings)
         Assert.Contains("<Selected_FTP>Home</Selected_FTP>", settings)
+        Assert.Contains("<Ftp_Password>", settings)
+        Assert.DoesNotContain("<Ftp_Password>pw</Ftp_Password>", settings)
         form.Dispose()
 
         form = ShowMain()
         Try
             Assert.Equal("www", form.txttargetfolder_NT.Text)
+            Assert.Equal("pw", form.txtPassword_NT.Text)
             Answering(Reply(DialogResult.OK, "Office"), Sub() Raise(form.cmbconnectionrename, "Click"))
             Assert.Equal({"Office"}, form.lstconnection_NT.Items.Cast(Of String).ToArray)
             Assert.Equal("www", form.txttargetfolder_NT.Text)

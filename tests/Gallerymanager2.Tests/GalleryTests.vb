@@ -25,6 +25,13 @@ Public Class GalleryTests
         form.txtnewGal_NT.Text = "fourth"
         Assert.Equal(1, Answering(Reply(DialogResult.OK), Sub() Raise(form.cmbGalnew, "Click")))
         Assert.Equal({"gallery 1", "second", "third"}, Names(form.lstGallery_NT))
+        ' The top two moved up stay where they are.
+        SelectOnly(form.lstGallery_NT, 0)
+        form.lstGallery_NT.SetSelected(1, True)
+        Raise(form.cmbGalUp_NT, "Click")
+        Assert.Equal({"gallery 1", "second", "third"}, Names(form.lstGallery_NT))
+        Assert.True(File.Exists(Path.Combine(data, "gallery_3", "third.jpg")))
+        form.lstGallery_NT.ClearSelected()
 
         SelectOnly(form.lstGallery_NT, 2)
         Raise(form.cmbGalTop_NT, "Click")
@@ -77,6 +84,23 @@ Public Class GalleryTests
                                       End If
                                   End Sub, Sub() Raise(form.cmbgaldirectlink, "Click")))
         CloseMain(form)
-        Assert.Contains("&gallery_text=[LINK]http://www.example.org&", ReadConfig("Project 1"))
+        Dim config As String = ReadConfig("Project 1")
+        Assert.Contains("&gallery_text=[LINK]http://www.example.org&", config)
+
+        ' An https link is edited as a hyperlink and keeps its prefix.
+        File.WriteAllText(Path.Combine(Root, "Project 1", "gallerydata", "config_0.txt"), config.Replace("http://", "https://"), Text.Encoding.GetEncoding(1252))
+        form = ShowMain()
+        Dim hyperlink As Boolean
+        Answering(Sub(f)
+                      If TypeOf f Is Directlink Then
+                          hyperlink = CType(f, Directlink).opthyperlink.Checked
+                          Raise(CType(f, Directlink).cmbapply, "Click", False)
+                      End If
+                      ' Closes a message box, or the dialog if Apply refused the address.
+                      f.DialogResult = DialogResult.Cancel
+                  End Sub, Sub() Raise(form.cmbgaldirectlink, "Click"))
+        CloseMain(form)
+        Assert.True(hyperlink)
+        Assert.Contains("&gallery_text=[LINK]https://www.example.org&", ReadConfig("Project 1"))
     End Sub
 End Class

@@ -49,23 +49,30 @@ Public Class HomepageTests
 
     <Fact>
     Public Sub FixedCenteredSizeGivesTheDivAndMargins()
+        ' A half pixel is written with a point whatever the culture.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Dim form As frmmain = StartMain()
-        form.optfixtsize.Checked = True
-        form.txtgallerywidth_NT.Text = "600"
-        Raise(form.txtgallerywidth_NT, "Leave")
-        form.cboflashalignment_NT.SelectedIndex = 0
-        ' Still in the box on closing: saving the project leaves it.
-        form.TabControl.SelectedTab = form.Tabhtml
-        form.txtgalleryhight_NT.Focus()
-        form.txtgalleryhight_NT.Text = "400"
-        CloseMain(form)
+        Try
+            form.optfixtsize.Checked = True
+            form.txtgallerywidth_NT.Text = "601"
+            Raise(form.txtgallerywidth_NT, "Leave")
+            form.cboflashalignment_NT.SelectedIndex = 0
+            ' Still in the box on closing: saving the project leaves it.
+            form.TabControl.SelectedTab = form.Tabhtml
+            form.txtgalleryhight_NT.Focus()
+            form.txtgalleryhight_NT.Text = "400"
+            CloseMain(form)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.Contains("<Html_Flashheight>400</Html_Flashheight>", File.ReadAllText(SettingsFile))
 
         Dim page As String = File.ReadAllText(Path.Combine(Root, "Project 1", "index.htm"))
         Assert.Contains("<div id=""flashposition"">", page)
         Assert.Contains("margin-top: -200px;", page)
-        Assert.Contains("margin-left: -300px;", page)
-        Assert.Contains("width=""600"" height=""400""", page)
+        Assert.Contains("margin-left: -300.5px;", page)
+        Assert.Contains("width=""601"" height=""400""", page)
     End Sub
 
     <Fact>
@@ -84,7 +91,10 @@ Public Class HomepageTests
         Assert.Contains("background-color: #FFFFFF;", page)
         Assert.Contains("width=""100%"" height=""100%""", page)
 
+        ' A malformed stored colour is shown red.
+        File.WriteAllText(SettingsFile, File.ReadAllText(SettingsFile).Replace("#FFFFFF", "#GGHHII"))
         form = ShowMain()
+        Assert.Equal(Color.Red.ToArgb, form.cmbhtmlbackcol.BackColor.ToArgb)
         form.optcreateSP_False.Checked = True
         File.Delete(Path.Combine(project, "index.htm"))
         CloseMain(form)

@@ -47,10 +47,19 @@ Public Class LanguageTests
                           Raise(dialog.cmbubern, "Click", False)
                       End Sub, Sub() Raise(form.ts_createlang, "Click"))
             Answering(Sub(f)
+                          If Not TypeOf f Is frmlangcreate Then
+                              Reply(DialogResult.OK, "Klingon")(f)
+                              Exit Sub
+                          End If
                           Dim dialog As frmlangcreate = CType(f, frmlangcreate)
                           dialog.lstlang_NT.SelectedItem = "Deutsch"
                           Raise(dialog.cmbdel, "Click", False)
                           Assert.Equal({"English"}, Texts(dialog.lstlang_NT.Items))
+                          ' Nothing is selected after the delete, so a new language is refused.
+                          Try
+                              Raise(dialog.cmbnewlang, "Click", False)
+                          Catch ex As Exception
+                          End Try
                           f.DialogResult = DialogResult.Cancel
                       End Sub, Sub() Raise(form.ts_createlang, "Click"))
         Finally
@@ -58,5 +67,6 @@ Public Class LanguageTests
         End Try
         Assert.Contains("&button_label=previous|next|", ReadConfig("Project 1"))
         Assert.DoesNotContain("<Name>Deutsch</Name>", File.ReadAllText(SettingsFile))
+        Assert.DoesNotContain("<Name>Klingon</Name>", File.ReadAllText(SettingsFile))
     End Sub
 End Class

@@ -31,11 +31,25 @@ Public Class PictureTests
             Raise(form.cmbresample, "Click")
             Assert.Equal(New Size(40, 60), Dimension(stored))
 
+            ' A picture already in the shared folder is inserted without a copy.
+            Dim sharedfolder As String = Path.Combine(Root, "Project 1", "gallerydata", "shared")
+            Directory.CreateDirectory(sharedfolder)
+            File.Copy(NewPicture("pool.jpg", 30, 20), Path.Combine(sharedfolder, "pool.jpg"))
+            Dim inserted As String = Nothing
             form.lsvfiles.Items(0).Selected = True
             Answering(Sub(f)
-                          CType(f, HtmlEdit).txtEdit_NT.Text = "<i>Harbour</i>"
-                          f.DialogResult = DialogResult.OK
+                          If TypeOf f Is HtmlEdit Then
+                              Raise(CType(f, HtmlEdit).cmbaddpic, "Click", False)
+                              inserted = CType(f, HtmlEdit).txtEdit_NT.Text
+                              CType(f, HtmlEdit).txtEdit_NT.Text = "<i>Harbour</i>"
+                              f.DialogResult = DialogResult.OK
+                          ElseIf f.Controls.OfType(Of ComboBox).Any Then
+                              PickFile(Root & "\Project 1\gallerydata\shared\pool.jpg")(f)
+                          Else
+                              f.DialogResult = DialogResult.OK
+                          End If
                       End Sub, Sub() Raise(form.cmbFileDesc, "Click"))
+            Assert.Contains("<img src=""gallerydata/shared/pool.jpg"" width=""30"" height=""20""", inserted)
         Finally
             CloseMain(form)
         End Try
@@ -51,6 +65,12 @@ Public Class PictureTests
         Try
             AddPicture(form, NewPicture("a.jpg", 10, 10))
             AddPicture(form, NewPicture("b.jpg", 10, 10))
+            ' A picture that cannot be copied is not listed.
+            Directory.CreateDirectory(Path.Combine(gallery, "e.jpg"))
+            Assert.Equal(2, Answering(Sub(f)
+                                          If f.Controls.OfType(Of ComboBox).Any Then PickFile(NewPicture("e.jpg", 5, 5))(f) Else f.DialogResult = DialogResult.OK
+                                      End Sub, Sub() Raise(form.cmbFileNew, "Click")))
+            Assert.Equal(2, form.lsvfiles.Items.Count)
             Raise(form.lsvfiles, "AfterLabelEdit", Args:=New LabelEditEventArgs(0, "c:d.jpg"))
             Assert.True(File.Exists(Path.Combine(gallery, "cd.jpg")))
             Assert.False(File.Exists(Path.Combine(gallery, "a.jpg")))

@@ -20,12 +20,19 @@ Public Class SettingsDialogTests
     Public Sub ListsLanguageFilesAndStoresJpegQuality()
         Dim form As frmmain = StartMain()
         Dim languages As String() = Nothing
-        InSettings(form, Sub(dialog)
-                             languages = dialog.lsvApplang.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(1).Text).OrderBy(Function(t) t).ToArray
-                             dialog.tb_Jpgcomp.Value = 55
-                             Raise(dialog.tb_Jpgcomp, "Leave", False)
-                         End Sub)
-        CloseMain(form)
+        ' A malformed language file is left out.
+        Dim broken As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language", "LangBAD.xml")
+        File.WriteAllText(broken, "<langdoc>")
+        Try
+            InSettings(form, Sub(dialog)
+                                 languages = dialog.lsvApplang.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(1).Text).OrderBy(Function(t) t).ToArray
+                                 dialog.tb_Jpgcomp.Value = 55
+                                 Raise(dialog.tb_Jpgcomp, "Leave", False)
+                             End Sub)
+        Finally
+            File.Delete(broken)
+            CloseMain(form)
+        End Try
         Assert.Equal({"LangDEU.xml:Deutsch", "LangENG.xml:English"}, languages)
         Assert.Contains("<JPEG_Compression>55</JPEG_Compression>", File.ReadAllText(SettingsFile))
     End Sub
@@ -53,6 +60,7 @@ Public Class SettingsDialogTests
         Directory.CreateDirectory(source)
         File.WriteAllText(Path.Combine(source, "config.txt"), "&backgroundcolor=0x102030&" & vbCrLf & "&title=Summer&" & vbCrLf & "&galleryname=Beach&" & vbCrLf & "&gallery_1=no&" & vbCrLf, Text.Encoding.GetEncoding(1252))
         File.WriteAllText(Path.Combine(source, "index.htm"), "old page")
+        File.WriteAllText(Path.Combine(source, "gallerymanager.swf"), "old movie")
 
         Dim form As frmmain = StartMain()
         Try
@@ -62,6 +70,21 @@ Public Class SettingsDialogTests
             Assert.Equal("Summer", form.txttitleofhomepage_NT.Text)
             Assert.Equal(Color.FromArgb(16, 32, 48).ToArgb, form.cmbhtmlbackcol.BackColor.ToArgb)
             Assert.False(File.Exists(Path.Combine(Root, "Holiday", "gallerydata", "index.htm")))
+            Assert.False(File.Exists(Path.Combine(Root, "Holiday", "gallerydata", "gallerymanager.swf")))
+
+            ' With the name and its nine numbered forms taken, nothing is imported.
+            For i As Integer = 1 To 9
+                form.Usersettings.AddProject("Holiday(" & i & ")")
+            Next
+            Dim dialogs As Integer = 0
+            InSettings(form, Sub(dialog) Raise(dialog.cmbImportFromR1, "Click", False),
+                       Sub(f)
+                           dialogs += 1
+                           If dialogs = 1 Then PickFolder(source)(f) Else f.DialogResult = DialogResult.OK
+                       End Sub)
+            Assert.Equal(2, dialogs)
+            Assert.DoesNotContain("", Texts(ProjectList(form).Items))
+            Assert.False(Directory.Exists(Path.Combine(Root, "gallerydata")))
         Finally
             CloseMain(form)
         End Try

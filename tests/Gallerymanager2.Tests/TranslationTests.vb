@@ -18,5 +18,11 @@ Public Class TranslationTests
             Assert.Equal(original.GetTextbyID(id, "x"), converted.GetTextbyID(id, "x"))
         Next
         Assert.Equal("oben, mittig", converted.GetTextbyText("top, center"))
+        Assert.Equal("N/A", converted.GetTextbyText("say ""hello"""))
+
+        ' A file of ID texts alone.
+        File.WriteAllText(Path.Combine(folder, "ids.csv"), "byid,0007,Hallo" & vbCrLf, Text.Encoding.GetEncoding(1252))
+        original.Convert_csv2xml(Path.Combine(folder, "ids.csv"), Path.Combine(folder, "LangIDS.xml"))
+        Assert.Equal("Hallo", New clsTranslation(Path.Combine(folder, "LangIDS.xml")).GetTextbyID("0007"))
     End Sub
 End Class
