@@ -19,7 +19,6 @@ Public Class Pallet
         Me.Width = 290
         Me.Height = 290
         pallet_colors_load()
-        g = Me.CreateGraphics()
         Refresh()
     End Sub
 

@@ -49,6 +49,7 @@ Class WebRequest_POST
 
         ' Start the asynchronous operation.
         allDone.Reset()
+        m_Error = Nothing
 
         Try
             Dim Result As IAsyncResult = request.BeginGetRequestStream(AddressOf ReadCallback, rs)

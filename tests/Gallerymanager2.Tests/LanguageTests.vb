@@ -56,10 +56,7 @@ Public Class LanguageTests
                           Raise(dialog.cmbdel, "Click", False)
                           Assert.Equal({"English"}, Texts(dialog.lstlang_NT.Items))
                           ' Nothing is selected after the delete, so a new language is refused.
-                          Try
-                              Raise(dialog.cmbnewlang, "Click", False)
-                          Catch ex As Exception
-                          End Try
+                          Raise(dialog.cmbnewlang, "Click", False)
                           f.DialogResult = DialogResult.Cancel
                       End Sub, Sub() Raise(form.ts_createlang, "Click"))
         Finally
