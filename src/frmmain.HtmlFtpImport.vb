@@ -2,7 +2,6 @@ Option Explicit On
 #Region "Imports"
 Imports Resample
 Imports System.Math
-Imports Gallerymanager2.GalleryConfig
 Imports Microsoft
 Imports Microsoft.Win32
 #End Region

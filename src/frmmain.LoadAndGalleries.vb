@@ -4,7 +4,6 @@ Option Explicit On
 Imports System.IO
 Imports System.Drawing
 Imports System.ComponentModel
-Imports Gallerymanager2.clsGlobals
 Imports Gallerymanager2.Help_Method
 
 

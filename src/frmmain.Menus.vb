@@ -8,7 +8,6 @@ Imports System.Collections
 Imports System.Drawing.Imaging
 
 Imports Gallerymanager2.Help_Method
-Imports Gallerymanager2.Language
 
 Partial Public Class frmmain
     Inherits System.Windows.Forms.Form

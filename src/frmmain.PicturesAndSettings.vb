@@ -2,7 +2,6 @@ Option Explicit On
 Option Strict On
 
 Imports System.IO
-Imports Resample.Imaging
 Imports System.Drawing.Text
 Imports Microsoft.Win32
 
