@@ -56,8 +56,7 @@ Module Help_Method
                 System.Security.Principal.WindowsPrincipal Then
             ' The user is using Windows authentication.
             Dim parts() As String = Split(My.User.Name, "\", , CompareMethod.Binary)
-            Dim username As String = parts(1)
-            Return username
+            Return parts(1)
         Else
             Return My.User.Name
         End If
@@ -89,9 +88,9 @@ Module Help_Method
     End Function
     Private Function IsNTOS() As Boolean
 
-        Dim Augoo As OperatingSystem = Environment.[OSVersion]
+        Dim OS As OperatingSystem = Environment.OSVersion
 
-        Select Case Augoo.Platform
+        Select Case OS.Platform
             Case PlatformID.Win32Windows
                 Return False
             Case PlatformID.Win32NT

@@ -34,7 +34,7 @@ Public Class Pallet
         For i As Integer = 1 To 216
             ' Cell origin is ((col - 1) * 24 + 2, (row - 1) * 16 + 2), e.g. column 3, row 2 starts
             ' at (50, 18).
-            Using Brush As New SolidBrush(pallet_colors(i).a)
+            Using Brush As New SolidBrush(pallet_colors(i).Color)
                 g.FillRectangle(Brush, (pallet_colors(i)._x - 1) * 24 + 2, (pallet_colors(i)._y - 1) * 16 + 2, 20, 12)
             End Using
             If i = selected Then framePen = New Pen(Color.Black, 2) : pen2 = New Pen(Color.White, 1) Else _

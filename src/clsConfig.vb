@@ -641,10 +641,9 @@ Public Class clsConfig
 
     Private Sub ReadFiles()
         Dim Paramterlist As String() = Nothing
-        Dim tmpValues As String()
         Dim tmpParameter As Boolean = False
         Dim varList As New ArrayList
-        Dim varIObj As String = String.Empty
+        Dim ConfigText As String = String.Empty
         Dim varValue As String = String.Empty
         Dim varKey As String = String.Empty
         Dim Lngcount As Integer = -1
@@ -675,13 +674,13 @@ Public Class clsConfig
         End If
         For Each varFilename In ConfigFiles
             Lngcount += 1
-            varIObj = My.Computer.FileSystem.ReadAllText(varFilename, System.Text.Encoding.GetEncoding(1252))
+            ConfigText = My.Computer.FileSystem.ReadAllText(varFilename, System.Text.Encoding.GetEncoding(1252))
             varList2 = New ArrayList
             Do
-                Indexe = InStr(Indexe + 1, varIObj, "&")
-                endIndexe = InStr(Indexe + 1, varIObj, "&")
+                Indexe = InStr(Indexe + 1, ConfigText, "&")
+                endIndexe = InStr(Indexe + 1, ConfigText, "&")
                 If Indexe > endIndexe OrElse Indexe = 0 Then Exit Do
-                varKey = varIObj.Substring(Indexe, endIndexe - Indexe - 1)
+                varKey = ConfigText.Substring(Indexe, endIndexe - Indexe - 1)
                 Indexe = endIndexe
                 varList2.Add(varKey)
             Loop
@@ -1032,7 +1031,7 @@ Public Class clsConfig
         Dim words() As String
         Dim BilderImOrdner As New Queue
         Dim Ordnerorder As New ArrayList
-        Dim varParameter As New clsLngtxt
+        Dim varParameter As clsLngtxt
         Dim belegt As Boolean
         For Each varParameter In ConfigList
             For Each Zeichenkette In varParameter.Image_text

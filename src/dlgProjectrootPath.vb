@@ -1,7 +1,7 @@
 Public Class dlgProjectrootPath
     Protected MyProjectpathroot As String
 
-#Region "form size and close computand"
+#Region "form size and close command"
     Private Const WM_SYSCOMMAND As Int32 = &H112
     Private Const SC_CLOSE As Int32 = &HF060
 #End Region

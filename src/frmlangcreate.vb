@@ -81,7 +81,6 @@ Public Class frmlangcreate
         End If
 
         Dim MyNewLang As ArrayList
-        MyNewLang = New ArrayList
         ' With Nothing the call returns the stored labels; passing a list stores it instead.
         MyNewLang = frmmain.Usersettings.Buttonlabel(lstlang_NT.SelectedItem.ToString, Nothing)
 
@@ -134,7 +133,6 @@ Public Class frmlangcreate
 
         'fill the list
         Dim MyLangPack As ArrayList
-        MyLangPack = New ArrayList
         MyLangPack = frmmain.Usersettings.Buttonlabel(LangFrom, Nothing)
         frmmain.Usersettings.Buttonlabel(MyLang, MyLangPack)
 

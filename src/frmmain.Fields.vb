@@ -65,7 +65,7 @@ Partial Public Class frmmain
 
 #End Region
 
-#Region " WebBrowser Variools variables "
+#Region " WebBrowser various variables "
 
     '   110915
     Private Configpath As String = String.Empty
@@ -73,7 +73,7 @@ Partial Public Class frmmain
     Private URLOnlineHelp As String = "http://www.vendor-site.example/php/onlinehelp.php"
 
     Private URLVersionCheck As String = "http://www.vendor-site.example/php/versioncheck.php"
-    '/WebBrowser Variools variables
+    '/WebBrowser various variables
 
 #End Region
 

@@ -38,7 +38,7 @@ Partial Public Class frmmain
     ''' is returned unchanged.
     ''' </summary>
     Private Function GetShared(ByVal Parameter As Auswahl) As String
-        Dim Auswahl As New OpenFileDialog
+        Dim OpenDialog As New OpenFileDialog
         Dim FileDestination As String = String.Empty
         Dim Filepath As String = Usersettings.Projectrootpath("") & "\" & SelProjekt & SharedFolder & "\"
         Dim cpy_Name As String
@@ -46,20 +46,20 @@ Partial Public Class frmmain
 
         Select Case Parameter
             Case frmmain.Auswahl.Picture
-                Auswahl.Filter = Translation.GetTextbyID("0101", "")
+                OpenDialog.Filter = Translation.GetTextbyID("0101", "")
                 FileDestination = ProjConfig.Backgroundimage
             Case frmmain.Auswahl.Sound
-                Auswahl.Filter = Translation.GetTextbyID("0103", "")
+                OpenDialog.Filter = Translation.GetTextbyID("0103", "")
                 FileDestination = ProjConfig.Sound
         End Select
 
 
-        Auswahl.Multiselect = False
-        Auswahl.Title = Translation.GetTextbyText("select file")
+        OpenDialog.Multiselect = False
+        OpenDialog.Title = Translation.GetTextbyText("select file")
 
         'Kopiert neues PIC in das Shared Verzeichnis
-        If Auswahl.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Selected_File = Auswahl.FileName
+        If OpenDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Selected_File = OpenDialog.FileName
             cpy_Name = System.IO.Path.GetFileName(Selected_File).ToLower
             Verz_da_erstelle(Filepath, True, False)
 
@@ -245,7 +245,7 @@ Partial Public Class frmmain
     ''' Writes the same page once under every file name configured for the project.
     ''' </summary>
     Private Sub Create_Html(ByVal Htmlpfad As String)
-        Dim Files As New ArrayList
+        Dim Files As ArrayList
         Dim i As Integer
 
         Files = Usersettings.Html_Filenames(SelProjekt, Nothing)
@@ -867,7 +867,6 @@ NoFtpInRegistryFound:
 
         'Anzuzeigende Dateien(Bilder & Hintergundmusik)
         Ausgeben = New ArrayList
-        Temp_List = New ArrayList
         If ProjConfig.Backgroundimage <> String.Empty Then Ausgeben.Add(ProjConfig.Backgroundimage)
         ' "no" marks a project without sound.
         If ProjConfig.Sound <> String.Empty And ProjConfig.Sound <> "no" Then Ausgeben.Add(ProjConfig.Sound)

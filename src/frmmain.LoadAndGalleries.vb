@@ -557,12 +557,10 @@ Partial Public Class frmmain
         End If
 
         Dim LngTxtDesc As ArrayList
-        LngTxtDesc = New ArrayList
         LngTxtDesc = ProjConfig.LngTexte.Gallery_text
         webbGaldesc.DocumentText = ToHtml(LngTxtDesc.Item(indx).ToString)
 
         Dim filelist As ArrayList
-        filelist = New ArrayList
 
         If ProjConfig.Gallerys.Count <> 0 Then
             Try
@@ -602,10 +600,8 @@ Partial Public Class frmmain
 
         path = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder
 
-        res = New ArrayList
         res = Help_Method.LstSelectedIndices2AL(lstGallery_NT.SelectedIndices)
 
-        sort = New ArrayList
         If ProjConfig.Gallery_reversed Then
             res = Help_Method.LstIndices_reverse(res, lstGallery_NT.Items.Count)
 
@@ -632,10 +628,8 @@ Partial Public Class frmmain
 
         path = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder
 
-        res = New ArrayList
         res = Help_Method.LstSelectedIndices2AL(lstGallery_NT.SelectedIndices)
 
-        sort = New ArrayList
         If ProjConfig.Gallery_reversed Then
             res = Help_Method.LstIndices_reverse(res, lstGallery_NT.Items.Count)
 
@@ -659,10 +653,8 @@ Partial Public Class frmmain
 
         path = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder
 
-        res = New ArrayList
         res = Help_Method.LstSelectedIndices2AL(lstGallery_NT.SelectedIndices)
 
-        sort = New ArrayList
         If ProjConfig.Gallery_reversed Then
             res = Help_Method.LstIndices_reverse(res, lstGallery_NT.Items.Count)
 
@@ -687,10 +679,8 @@ Partial Public Class frmmain
 
         path = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder
 
-        res = New ArrayList
         res = Help_Method.LstSelectedIndices2AL(lstGallery_NT.SelectedIndices)
 
-        sort = New ArrayList
         If ProjConfig.Gallery_reversed Then
             res = Help_Method.LstIndices_reverse(res, lstGallery_NT.Items.Count)
 

@@ -619,7 +619,7 @@ Partial Public Class frmmain
 
         lstGallery_NT.Items.Clear()
         If ProjConfig.Gallery_reversed = True Then
-            Dim rev As New ArrayList
+            Dim rev As ArrayList
 
             ' rev is the project's own list, not a copy. It is reversed only for display and
             ' reversed back right after, so the stored order stays unchanged.
@@ -647,7 +647,7 @@ Partial Public Class frmmain
 
         lstGallery_NT.Items.Clear()
         If ProjConfig.Gallery_reversed = True Then
-            Dim rev As New ArrayList
+            Dim rev As ArrayList
 
             rev = ProjConfig.LngTexte.Galleryname
             rev.Reverse()

@@ -37,13 +37,13 @@ Partial Public Class frmmain
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
 
-        Dim eCDirInfo As OpenFileDialog = New OpenFileDialog
-        eCDirInfo.Filter = Translation.GetTextbyID("0102")
-        eCDirInfo.Multiselect = True
-        eCDirInfo.Title = Translation.GetTextbyText("select file")
-        If eCDirInfo.ShowDialog() = DialogResult.OK Then
+        Dim OpenDialog As OpenFileDialog = New OpenFileDialog
+        OpenDialog.Filter = Translation.GetTextbyID("0102")
+        OpenDialog.Multiselect = True
+        OpenDialog.Title = Translation.GetTextbyText("select file")
+        If OpenDialog.ShowDialog() = DialogResult.OK Then
 
-            Dim Arraylist_fulpath As String() = eCDirInfo.FileNames
+            Dim Filepaths As String() = OpenDialog.FileNames
 
             Try
                 ' A gallery with no pictures holds the string "no" instead of an ArrayList (see
@@ -56,7 +56,7 @@ Partial Public Class frmmain
                 ProjConfig.Gallerys.Insert(di, Filelist)
             End Try
 
-            For Each iBitmap In Arraylist_fulpath
+            For Each iBitmap In Filepaths
                 ' tesfile bis 15 files : für die free version!!!!!!
                 If Register.IsRegistered Then
                 Else
@@ -132,7 +132,7 @@ Partial Public Class frmmain
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
 
-        Dim Filelist As New ArrayList
+        Dim Filelist As ArrayList
         Dim iBitmap, Pfad As String
         Dim liscon As Integer
         Try
@@ -318,7 +318,7 @@ Partial Public Class frmmain
         End If
 
         'datei löschen
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             ' cmbFileDel_Click does not use sender or e, so Nothing is passed for both.
             cmbFileDel_Click(Nothing, Nothing)
         End If
@@ -336,8 +336,8 @@ Partial Public Class frmmain
         If ProjConfig.Gallery_reversed Then
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
-        Dim Filelist As New ArrayList
-        Dim selIndizes As New ArrayList
+        Dim Filelist As ArrayList
+        Dim selIndizes As ArrayList
 
         Try
             Filelist = CType(ProjConfig.Gallerys(di), ArrayList)
@@ -361,8 +361,8 @@ Partial Public Class frmmain
         If ProjConfig.Gallery_reversed Then
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
-        Dim Filelist As New ArrayList
-        Dim selIndizes As New ArrayList
+        Dim Filelist As ArrayList
+        Dim selIndizes As ArrayList
 
         Try
             Filelist = CType(ProjConfig.Gallerys(di), ArrayList)
@@ -384,8 +384,8 @@ Partial Public Class frmmain
         If ProjConfig.Gallery_reversed Then
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
-        Dim Filelist As New ArrayList
-        Dim selIndizes As New ArrayList
+        Dim Filelist As ArrayList
+        Dim selIndizes As ArrayList
 
         Try
             Filelist = CType(ProjConfig.Gallerys(di), ArrayList)
@@ -408,8 +408,8 @@ Partial Public Class frmmain
         If ProjConfig.Gallery_reversed Then
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
-        Dim Filelist As New ArrayList
-        Dim selIndizes As New ArrayList
+        Dim Filelist As ArrayList
+        Dim selIndizes As ArrayList
 
         Try
             Filelist = CType(ProjConfig.Gallerys(di), ArrayList)
@@ -427,7 +427,7 @@ Partial Public Class frmmain
     Private Sub cmbresample_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbresample.Click
         Dim lisselindex As Integer
         Dim Orginal_Bmap, Resample_Bmap As Drawing.Bitmap
-        Dim actwidth, herz, pgbarmin, pgbarmax As Integer
+        Dim actwidth, TargetHeight, pgbarmin, pgbarmax As Integer
         Dim start_time As Date
         Dim elapsedTime As TimeSpan
         Dim ShowProgressbar As Boolean = False
@@ -460,7 +460,7 @@ Partial Public Class frmmain
         If ProjConfig.Gallery_reversed Then
             di = Help_Method.LstIndex_reverse(di, lstGallery_NT.Items.Count)
         End If
-        Dim Filelist As New ArrayList
+        Dim Filelist As ArrayList
         Try
             Filelist = CType(ProjConfig.Gallerys(di), ArrayList)
         Catch ex As Exception
@@ -473,7 +473,7 @@ Partial Public Class frmmain
 
         ' txtheigh_NT_Leave limits this box to 200–1500, but a value typed without leaving the box
         ' is parsed as it stands.
-        herz = Integer.Parse(txtheigh_NT.Text)
+        TargetHeight = Integer.Parse(txtheigh_NT.Text)
         Dim ImagesFullPath As String = Usersettings.Projectrootpath & "\" & SelProjekt & GallFolder & "\gallery_" & di + 1
 
         For Each lisselindex In lsvfiles.SelectedIndices
@@ -505,10 +505,10 @@ Partial Public Class frmmain
                     Orginal_Bmap = New Drawing.Bitmap(SystemPath(Tempfilename))
                     ' The width keeps the aspect ratio. VB's / divides as floating point, so for a
                     ' height of 600 a 1200x800 picture gives 600 / 800 * 1200 = 900.
-                    actwidth = CInt(herz / Orginal_Bmap.Size.Height * Orginal_Bmap.Size.Width)
+                    actwidth = CInt(TargetHeight / Orginal_Bmap.Size.Height * Orginal_Bmap.Size.Width)
 
                     ' zu bildern konvertieren
-                    Resample_Bmap = pictureedit.PicResample(Orginal_Bmap, (actwidth), herz, chkQuality.Checked)
+                    Resample_Bmap = pictureedit.PicResample(Orginal_Bmap, actwidth, TargetHeight, chkQuality.Checked)
 
                     ' A Bitmap loaded from a file keeps that file open, so it must be disposed
                     ' before the file can be deleted and rewritten.

@@ -22,7 +22,7 @@ Partial Public Class frmmain
         frmProgressBar.Pgb.Minimum = 0
         frmProgressBar.Pgb.Maximum = imagelst.Count
         frmProgressBar.Pgb.Value = 0
-        Dim befehl As Boolean = False
+        Dim ShowProgressbar As Boolean = False
         Dim file_pfad As String
         Dim f As IO.FileInfo
         lsvfiles.Items.Clear()
@@ -44,10 +44,10 @@ Partial Public Class frmmain
                     Item.SubItems.Add(MadeThumbmail_getSize(file_pfad, False))
                     Dim myts As TimeSpan = Date.Now.Subtract(starttime)
                     ' The progress window appears only once a single dimension read took over 200
-                    ' ms and there is more than one file. befehl records this so the window is
-                    ' closed only if it was shown.
-                    If myts.TotalMilliseconds > 200 And Not befehl And imagelst.Count > 1 Then
-                        befehl = True
+                    ' ms and there is more than one file. ShowProgressbar records this so the
+                    ' window is closed only if it was shown.
+                    If myts.TotalMilliseconds > 200 And Not ShowProgressbar And imagelst.Count > 1 Then
+                        ShowProgressbar = True
                         frmProgressBar.Show()
                     End If
                 Else
@@ -59,7 +59,7 @@ Partial Public Class frmmain
         Next
         lsvfiles.EndUpdate()
         Cursor = Cursors.Default
-        If befehl = True Then frmProgressBar.Close()
+        If ShowProgressbar = True Then frmProgressBar.Close()
     End Sub
 
     Private Sub lstProject_update(Optional ByVal index As Integer = 0)
@@ -85,13 +85,13 @@ Partial Public Class frmmain
     End Sub
 
     Private Sub Designsread(ByVal DesignsPath As String)
-        Dim wordy() As String
+        Dim parts() As String
         For Each Datei As String In My.Computer.FileSystem.GetFiles(DesignsPath)
-            wordy = Split(My.Computer.FileSystem.GetName(Datei.ToString), ".")
+            parts = Split(My.Computer.FileSystem.GetName(Datei.ToString), ".")
             ' Only the text between the first and second dot is checked, so "x.swf" adds "x" but
             ' "x.y.swf" is skipped.
-            If LCase(wordy(1)) = "swf" Then
-                Designslist.Add(wordy(0))
+            If LCase(parts(1)) = "swf" Then
+                Designslist.Add(parts(0))
             End If
         Next
 
@@ -311,7 +311,7 @@ Partial Public Class frmmain
         For intCounter = 0 To chklsthtmlfilename.Items.Count - 1
             chklsthtmlfilename.SetItemChecked(intCounter, False)
         Next
-        Dim filenamearray As New ArrayList
+        Dim filenamearray As ArrayList
 
         filenamearray = Usersettings.Html_Filenames(SelProjekt, Nothing)
 
@@ -368,23 +368,23 @@ Partial Public Class frmmain
         ' Focus leaves the field being edited before any settings are written.
         TabControl.Focus()
 
-        Dim dummyb As ArrayList
+        Dim Labels As ArrayList
         Dim i2 As Integer = 0
         ' LngIndex is switched per language so LngTexte addresses that language. Stored button
         ' labels replace the project's only when the first label is not empty. The original index
         ' is restored afterwards.
-        Dim i21 As Integer = ProjConfig.LngIndex
+        Dim CurLngIndex As Integer = ProjConfig.LngIndex
         For Each elem As String In ProjConfig.Languages
             ProjConfig.LngIndex = i2
 
-            dummyb = Usersettings.Buttonlabel(elem, Nothing)
-            If dummyb(0).ToString <> String.Empty Then
-                ProjConfig.LngTexte.Button_label = dummyb
+            Labels = Usersettings.Buttonlabel(elem, Nothing)
+            If Labels(0).ToString <> String.Empty Then
+                ProjConfig.LngTexte.Button_label = Labels
             End If
 
             i2 += 1
         Next
-        ProjConfig.LngIndex = i21
+        ProjConfig.LngIndex = CurLngIndex
 
 
         Try
@@ -578,9 +578,7 @@ Partial Public Class frmmain
             If Not Replace Then Exit Sub
             If Replace Then ThumbList.RemoveByKey(Filename)
         End If
-        Dim dummy As Bitmap
-        dummy = pictureedit.Thumbnail_Proportional(Picture, 0, 150)
-        ThumbList.Add(Filename, dummy, Size)
+        ThumbList.Add(Filename, pictureedit.Thumbnail_Proportional(Picture, 0, 150), Size)
     End Sub
 
     ''' <summary>

@@ -1,11 +1,11 @@
 Module modColor
     ''' <summary>
-    ''' One palette entry: _name holds "#RRGGBB", a the parsed color, _x the column (1 to 12) and _y
-    ''' the row (1 to 18).
+    ''' One palette entry: _name holds "#RRGGBB", Color the parsed color, _x the column (1 to 12)
+    ''' and _y the row (1 to 18).
     ''' </summary>
     Structure _color
         Dim _name As String
-        Dim a As Color
+        Dim Color As Color
         Dim _x As Integer
         Dim _y As Integer
     End Structure
@@ -62,7 +62,7 @@ Module modColor
                 ' Row-major index, e.g. row 2, column 3 gives (2 - 1) * 12 + 3 = 15; row 1, column
                 ' 1 is "#FF00FF" and row 18, column 12 is "#000000".
                 pallet_colors((i - 1) * 12 + q)._name = str
-                pallet_colors((i - 1) * 12 + q).a = ColorTranslator.FromHtml(str)
+                pallet_colors((i - 1) * 12 + q).Color = ColorTranslator.FromHtml(str)
                 pallet_colors((i - 1) * 12 + q)._x = q
                 pallet_colors((i - 1) * 12 + q)._y = i
             Next
@@ -71,10 +71,9 @@ Module modColor
 
     Public Function color_in_pallet(ByVal e As Color) As Integer
         For i As Integer = 1 To 216
-            Dim dada = pallet_colors(i).a.ToArgb
             ' Only ARGB values are compared, so a named color such as Color.White matches its hex
             ' entry, and any alpha other than 255 never matches.
-            If dada.ToString = e.ToArgb.ToString Then
+            If pallet_colors(i).Color.ToArgb = e.ToArgb Then
                 Return i
             End If
         Next

@@ -34,9 +34,7 @@ Module pictureedit
 
             Dim service As New ResamplingService
 
-            Dim bm As Bitmap = service.Resample(SrcPicture, Width, Hight)
-
-            Return bm
+            Return service.Resample(SrcPicture, Width, Hight)
 
         End If
 
@@ -64,12 +62,12 @@ Module pictureedit
 
     End Function
 
-    Public Sub JPEGCompression(ByVal Image As Drawing.Image, ByVal OutPutFile As String, ByVal Qualitiy As Integer)
+    Public Sub JPEGCompression(ByVal Image As Drawing.Image, ByVal OutPutFile As String, ByVal Quality As Integer)
 
         Dim JPEGCodec As Imaging.ImageCodecInfo() = Imaging.ImageCodecInfo.GetImageEncoders
         Dim JPEGParam As New Imaging.EncoderParameters(1)
 
-        JPEGParam.Param(0) = New Imaging.EncoderParameter(Encoder.Quality, Qualitiy)
+        JPEGParam.Param(0) = New Imaging.EncoderParameter(Encoder.Quality, Quality)
 
         ' The encoder is chosen by its position in the GetImageEncoders list, not by MIME type.
         Image.Save(SystemPath(OutPutFile), JPEGCodec(1), JPEGParam)
