@@ -83,7 +83,7 @@ Public Class Browserselection
             ' LabelEdit.
             newliste.Add(sub_item.Text & "|" & sub_item.SubItems.Item(1).Text)
         Next
-        frmmain.Usersettings.SetBowser(newliste)
+        frmmain.Usersettings.SetBrowser(newliste)
         For Each sub_item As ListViewItem In lsvbrowser.Items
             ' The marker is a third sub-item. If no item carries it, the preview browser is not
             ' set here.

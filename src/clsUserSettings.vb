@@ -522,23 +522,23 @@ Public Class clsUserSettings
     ''' and refilled as Item_0, Item_1, and so on. An empty string is not written but still uses up
     ''' its index, so {"a","","b"} yields Item_0 and Item_2, and GetBrowser returns two entries.
     ''' </summary>
-    Public Sub SetBowser(ByVal Browserlist As ArrayList)
+    Public Sub SetBrowser(ByVal Browserlist As ArrayList)
         Dim Xpath As String
-        Dim Coordroot As XmlNode
+        Dim Browserroot As XmlNode
         Dim Browser As String
         Xpath = "/Usersettings/Browser"
-        Coordroot = XmlDoc.SelectSingleNode(Xpath)
-        If IsNothing(Coordroot) Then
+        Browserroot = XmlDoc.SelectSingleNode(Xpath)
+        If IsNothing(Browserroot) Then
             CreateNode(Xpath)
-            Coordroot = XmlDoc.SelectSingleNode(Xpath)
+            Browserroot = XmlDoc.SelectSingleNode(Xpath)
         End If
         Xpath = "/Usersettings/Browser/Program"
-        Coordroot = XmlDoc.SelectSingleNode(Xpath)
-        If IsNothing(Coordroot) Then
+        Browserroot = XmlDoc.SelectSingleNode(Xpath)
+        If IsNothing(Browserroot) Then
             CreateNode(Xpath)
-            Coordroot = XmlDoc.SelectSingleNode(Xpath)
+            Browserroot = XmlDoc.SelectSingleNode(Xpath)
         End If
-        Coordroot.RemoveAll()
+        Browserroot.RemoveAll()
         Dim Item As Integer = 0
         For Each Browser In Browserlist
             Xpath = "/Usersettings/Browser/Program/Item_" & Item.ToString
@@ -552,18 +552,18 @@ Public Class clsUserSettings
     ''' add them. Without Program this only reads and returns an empty string while unset.
     ''' </summary>
     Public Function PreviewBrowser(Optional ByVal Program As String = "") As String
-        Dim Coordroot As XmlNode
+        Dim Browserroot As XmlNode
         Dim Xpath As String = "/Usersettings/Browser"
-        Coordroot = XmlDoc.SelectSingleNode(Xpath)
-        If IsNothing(Coordroot) Then
+        Browserroot = XmlDoc.SelectSingleNode(Xpath)
+        If IsNothing(Browserroot) Then
             CreateNode(Xpath)
-            Coordroot = XmlDoc.SelectSingleNode(Xpath)
+            Browserroot = XmlDoc.SelectSingleNode(Xpath)
         End If
         Xpath = "/Usersettings/Browser/Preview"
-        Coordroot = XmlDoc.SelectSingleNode(Xpath)
-        If IsNothing(Coordroot) Then
+        Browserroot = XmlDoc.SelectSingleNode(Xpath)
+        If IsNothing(Browserroot) Then
             CreateNode(Xpath)
-            Coordroot = XmlDoc.SelectSingleNode(Xpath)
+            Browserroot = XmlDoc.SelectSingleNode(Xpath)
         End If
         Xpath &= "/Name"
         Dim x As String = String.Empty

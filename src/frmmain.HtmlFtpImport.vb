@@ -88,7 +88,7 @@ Partial Public Class frmmain
     ''' Returns "W x H" for an image, loading it and storing a thumbnail when no size is cached or
     ''' Replace is set. .flv files are shown with the shared PicFLV picture.
     ''' </summary>
-    Private Function MadeThumbmail_getSize(ByVal FilePath As String, Optional ByVal Replace As Boolean = False) As String
+    Private Function MadeThumbnail_getSize(ByVal FilePath As String, Optional ByVal Replace As Boolean = False) As String
         Dim Thumb As Bitmap = Nothing
         Dim Size As String = String.Empty
 
@@ -115,9 +115,9 @@ Partial Public Class frmmain
         End If
         Return Size
     End Function
-    Private Function GetThumbmail(ByVal Filename As String) As Bitmap
+    Private Function GetThumbnail(ByVal Filename As String) As Bitmap
 
-        ' Uses the same path mapping as MadeThumbmail_getSize, so video files find the thumbnail
+        ' Uses the same path mapping as MadeThumbnail_getSize, so video files find the thumbnail
         ' stored under the PicFLV path.
         If Filename.EndsWith(".flv") Then Filename = Usersettings.Projectrootpath("") & "\" & SelProjekt & SharedFolder & "\" & PicFLV
 
@@ -716,7 +716,7 @@ Partial Public Class frmmain
         Dim ImportConfig As String
 
         'Holt die Lnguage für die Label
-        Button_Lang = Detect_Botton_Lng()   'Versucht die Sprache anhand der config zu ermitteln
+        Button_Lang = Detect_Button_Lng()   'Versucht die Sprache anhand der config zu ermitteln
         Importer = New clsImport
         Try
             'Starte The Configfilemodifikation

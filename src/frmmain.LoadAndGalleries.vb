@@ -183,7 +183,7 @@ Partial Public Class frmmain
             Dim projectname As String
             projectname = AdjustPath(Translation.GetTextbyText("Project 1"))
             ProjConfig = New clsConfig(Usersettings.Projectrootpath("") & "\" & projectname & GallFolder, False)
-            SetDefault_frome_scratch(projectname)
+            SetDefault_from_scratch(projectname)
             ts_cboproject_NT.SelectedIndex = 0
         End If
 
@@ -729,7 +729,7 @@ Partial Public Class frmmain
             ' Storage index 0 maps to folder gallery_1, matching the numbering used when a gallery
             ' is created.
             filepath = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder & "\gallery_" & CStr(indx + 1) & "\" & filename
-            PicBoxThumb.Image = GetThumbmail(filepath)
+            PicBoxThumb.Image = GetThumbnail(filepath)
         Else
             cmbFileDesc.Enabled = False
             cmbRotleft.Enabled = False

@@ -37,7 +37,7 @@ Partial Public Class frmmain
 
         If SelProjekt <> String.Empty Then Save_Project()
         ProjConfig = New clsConfig(Usersettings.Projectrootpath("") & "\" & Projektname & GallFolder, False)
-        SetDefault_frome_scratch(Projektname)
+        SetDefault_from_scratch(Projektname)
         ' Written here and SelProjekt cleared, so selecting it loads the new project and saves
         ' nothing for it before Parameter2form has filled its settings.
         ProjConfig.WriteConfig(GetlicenseKey())
@@ -187,7 +187,7 @@ Partial Public Class frmmain
 
     End Sub
 
-    Private Sub ts_cboprojct_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ts_cboproject_NT.SelectedIndexChanged
+    Private Sub ts_cboproject_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ts_cboproject_NT.SelectedIndexChanged
         ' Only the project being left is saved. On the first selection, or after a rename or
         ' removal, there is nothing to save.
         If SelProjekt <> String.Empty Then

@@ -513,7 +513,7 @@ Partial Public Class frmmain
                     ' A Bitmap loaded from a file keeps that file open, so it must be disposed
                     ' before the file can be deleted and rewritten.
                     Orginal_Bmap.Dispose()
-                    MadeThumbmail_getSize(Tempfilename, True)
+                    MadeThumbnail_getSize(Tempfilename, True)
 
                     ' delete existing bitmap
                     My.Computer.FileSystem.DeleteFile(Tempfilename)
@@ -522,7 +522,7 @@ Partial Public Class frmmain
                     pictureedit.JPEGCompression(Resample_Bmap, Tempfilename, Integer.Parse(Usersettings.JPEG_Compression))
                     Resample_Bmap.Dispose()
 
-                    MadeThumbmail_getSize(Tempfilename, True)
+                    MadeThumbnail_getSize(Tempfilename, True)
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Gallerymanager", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -613,9 +613,9 @@ Partial Public Class frmmain
                 If Resample_Bmap IsNot Nothing Then Resample_Bmap.Dispose()
             End Try
 
-            MadeThumbmail_getSize(Tempfilename, True)
+            MadeThumbnail_getSize(Tempfilename, True)
             ' read
-            PicBoxThumb.Image = GetThumbmail(Tempfilename)
+            PicBoxThumb.Image = GetThumbnail(Tempfilename)
             lsvfiles_update(liselectindex)
             Me.Cursor = Cursors.Default
 

@@ -34,14 +34,14 @@ Partial Public Class frmmain
                 Item = New ListViewItem(elem)
                 lsvfiles.Items.Add(Item)
                 ' Gallery folders are numbered from one, so stored index 0 reads from "gallery_1",
-                ' the folder SetDefault_frome_scratch creates.
+                ' the folder SetDefault_from_scratch creates.
                 file_pfad = Usersettings.Projectrootpath("") & "\" & SelProjekt & GallFolder & "\gallery_" & CStr(index + 1) & "\" & elem
                 If My.Computer.FileSystem.FileExists(file_pfad) Then
                     f = My.Computer.FileSystem.GetFileInfo(file_pfad)
                     ' Size is shown in KB with one decimal, for example 2560 bytes gives "2.5 KB".
                     Item.SubItems.Add(Format(f.Length / 1024, "0.0") & " KB")
                     starttime = Date.Now
-                    Item.SubItems.Add(MadeThumbmail_getSize(file_pfad, False))
+                    Item.SubItems.Add(MadeThumbnail_getSize(file_pfad, False))
                     Dim myts As TimeSpan = Date.Now.Subtract(starttime)
                     ' The progress window appears only once a single dimension read took over 200
                     ' ms and there is more than one file. ShowProgressbar records this so the
@@ -121,7 +121,7 @@ Partial Public Class frmmain
         PicBoxThumb.Image = Nothing
     End Sub
 
-    Private Sub SetDefault_frome_scratch(ByVal Projektname As String)
+    Private Sub SetDefault_from_scratch(ByVal Projektname As String)
         Dim gallname As String = Translation.GetTextbyText("gallery 1")
         Dim ProjPath As String = Usersettings.Projectrootpath("") & "\" & Projektname
         Dim GallPath As String = ProjPath & GallFolder
@@ -136,7 +136,7 @@ Partial Public Class frmmain
 
         SelProjekt = Projektname
 
-        Dim lngtext As String = Detect_Botton_Lng()
+        Dim lngtext As String = Detect_Button_Lng()
         ProjConfig.AddLanguage(lngtext, "")
         ProjConfig.LngTexte.Button_label = Usersettings.Buttonlabel(lngtext, Nothing)
         ProjConfig.AddGallery(gallname)
@@ -636,7 +636,7 @@ Partial Public Class frmmain
         Return myString
     End Function
 
-    Private Function Detect_Botton_Lng() As String
+    Private Function Detect_Button_Lng() As String
         ' Characters 5 to 7 of the language file name pick the button language. "DEU" gives the
         ' first language and anything else the second. A name shorter than seven characters makes
         ' Substring throw.

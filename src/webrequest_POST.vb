@@ -110,7 +110,6 @@ Class WebRequest_POST
 
         Dim postdata As [String] = m_PostVariable
         ' Create UTF8 encoded byte[] from the String
-        Dim asciiEnc As New ASCIIEncoding()
         ' The body is sent as UTF-8 bytes as given, so PostVariable must already be url-encoded to
         ' match the ContentType.
         Dim byteData As Byte() = Encoding.UTF8.GetBytes(postdata)
