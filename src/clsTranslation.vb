@@ -49,7 +49,7 @@ Public Class clsTranslation
         ' Matches only an item whose text attribute equals the current text exactly. With no match
         ' the result is "N/A", and callers assign it unchanged. A text holding a double quote is
         ' put in single quotes.
-        Dim Quote As String = If(Text.Contains(Chr(34)), "'", Chr(34))
+        Dim Quote As String = If(Text.Contains(ControlChars.Quote), "'", ControlChars.Quote)
         Dim String1 As String = "/langdoc/bytext/item[@text =" + Quote + Text + Quote + "]/text"
         Dim node As XmlNode = XmlDoc.SelectSingleNode(String1)
         If Not IsNothing(node) Then
@@ -60,7 +60,7 @@ Public Class clsTranslation
 
     Public Function GetTextbyID(ByVal ID As String, Optional ByVal Inserttext As String = "") As String
         Dim Buf As String = "No Translation for ID: " + ID
-        Dim String1 As String = "/langdoc/byid/item[@ID =" + Chr(34) + ID + Chr(34) + "]/text"
+        Dim String1 As String = "/langdoc/byid/item[@ID =" + ControlChars.Quote + ID + ControlChars.Quote + "]/text"
         Dim node As XmlNode = XmlDoc.SelectSingleNode(String1)
         If Not IsNothing(node) Then
             Buf = node.InnerText

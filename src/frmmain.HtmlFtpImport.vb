@@ -362,7 +362,7 @@ Partial Public Class frmmain
 
         ' Every single quote becomes a double quote here, including any inside the title or colour
         ' text.
-        Write_HTMLFile(Filename, Replace(HtmlText, "'", Chr(34)))
+        Write_HTMLFile(Filename, Replace(HtmlText, "'", ControlChars.Quote))
 
     End Sub
     ''' <summary>

@@ -22,7 +22,7 @@ Partial Public Class frmmain
                 i = InStr(i, UpString, "<img src=", CompareMethod.Text)
                 If i > 0 Then
                     i += 9
-                    i2 = InStr(i + 1, UpString, Chr(34), CompareMethod.Text)
+                    i2 = InStr(i + 1, UpString, ControlChars.Quote, CompareMethod.Text)
                     ' i is now the 0-based index just past the opening quote and i2 the 1-based
                     ' closing quote, so the length is i2 - i - 1; for <img src="a.jpg"> that is 16
                     ' - 10 - 1 = 5.
