@@ -45,10 +45,10 @@ Partial Public Class frmmain
         Dim Selected_File As String
 
         Select Case Parameter
-            Case frmmain.Auswahl.Picture
+            Case Auswahl.Picture
                 OpenDialog.Filter = Translation.GetTextbyID("0101", "")
                 FileDestination = ProjConfig.Backgroundimage
-            Case frmmain.Auswahl.Sound
+            Case Auswahl.Sound
                 OpenDialog.Filter = Translation.GetTextbyID("0103", "")
                 FileDestination = ProjConfig.Sound
         End Select
